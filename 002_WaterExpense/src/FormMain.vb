@@ -101,7 +101,7 @@ Public Class FormMain
         Dim saveFileDialog1 As New SaveFileDialog()
         Dim FileName As String
         ' Parts are not zero-padded, so backup names do not sort by date.
-        FileName = Day(Date.Now) & "_" & Month(Date.Now) & "_" & Year(Date.Now)
+        FileName = DateAndTime.Day(Date.Now) & "_" & Month(Date.Now) & "_" & Year(Date.Now)
 
         saveFileDialog1.FileName = "WEDB_" & FileName
         saveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop

@@ -30,4 +30,17 @@ Public Class ClasQanakGumar
     Public Gumar As String
 End Class
 
+''' <summary>
+''' Մեկ ջրաչափի տողը ցուցմունքների ձևում
+''' </summary>
+Public Structure Cucmungner
+    Public pID As Long
+    Public pCod As TextBox
+    Public pNaxqinArgeq As TextBox
+    Public pArgeq As TextBox
+    Public pNaxqin As Double
+    Public pNerka As Double
+    Public pHajord As Double
+End Structure
+
 End Namespace

@@ -428,20 +428,19 @@ Public Class Cucmunqner
 
         '-------------------------------------------------------------------
         '=====Jnjum enk vors unexel tvyalneri hashvarkman darcadaty=========
-        VorojichCount.AddEditDell_Item("DELETE FROM [Debts]  WHERE WaterUserID = " & pJrachapID & " AND Amsativ = #" & pAmsativ & "#;")
+        VorojichCount.AddEditDell_Item("DELETE FROM [Debts]  WHERE WaterUserID = " & pJrachapID & " AND Amsativ = #" & Format(pAmsativ, "MM/dd/yyyy") & "#;")
         '-------------------------------------------------------------------
 
         If pHashv > 0 Then
-            ' The rate is taken for the deleted reading's date, so 15 units at 100 give 1500.
-            pAmsovGin = AmsovSakagin(pAmsativ)
-            pHAWelacik = pHashv * pAmsovGin  'grumy tasnorden amis amov chenq poxi
-
             'Haredir amsativ haredir ev patmvel
             prez = "SELECT MIN(Amsativ) as verji FROM Cucmunqner Where  WaterMeterID IN (Select ID From WaterMeter Where WaterUserID = " & pJrachapID & ") And (Amsativ >= #" & HajordAmsva1(pAmsativ) & "#);"
             pHajordy = VorojichCount.VeradarcruArgeqn(prez, "verji")
 
             If Trim(pHajordy) <> "" Then
                 pHAnc = pHajordy
+                ' The rate is taken for the next reading's date, so 15 units at 100 give 1500.
+                pAmsovGin = AmsovSakagin(pHAnc)
+                pHAWelacik = pHashv * pAmsovGin  'grumy tasnorden amis amov chenq poxi
 
                 ' This is an UPDATE only, so with no Debts row on that date nothing is written.
                 VorojichCount.AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & pHashv & ", [money] = " & pHAWelacik & " WHERE WaterUserID = " & pJrachapID & " And (Amsativ = #" & Format(pHAnc, "MM/dd/yyyy") & "#)")

@@ -132,7 +132,7 @@ Public Class Jrogtagorcox
         ' This is set after binding and replaces the designer's FullRowSelect.
         DataGridView2.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
 
-        If DataGridView2.RowCount > 0 And pSelectTox > 0 Then NshiGridiToxn(DataGridView2, pSelectTox, 4)
+        If DataGridView2.RowCount > 0 And pSelectTox > 0 Then NshiGridiToxn(DataGridView2, pSelectTox, 1)
         ' -1 means no row is expanded.
         pBacRowId = -1
     End Sub
@@ -174,7 +174,7 @@ Public Class Jrogtagorcox
                 pZapros & _
                 " ORDER BY LastName, FirstName, MiddleName, Address;"
         DataGridErevaTvyal(pDG_SQL)
-        If DataGridView2.RowCount > 0 And pSelectTox > 0 Then NshiGridiToxn(DataGridView2, pSelectTox, 0)
+        If DataGridView2.RowCount > 0 And pSelectTox > 0 Then NshiGridiToxn(DataGridView2, pSelectTox, 1)
     End Sub
     'Սկզբնական վիճակի կոճակը
     Private Sub ToolStripButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
@@ -193,9 +193,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub DataGridView2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
-        ' A double-click on the ID column does nothing. Any other cell opens the customer for
+        ' A double-click on the expand column does nothing. Any other cell opens the customer for
         ' editing.
-        If e.RowIndex > -1 And e.ColumnIndex <> 1 Then
+        If e.RowIndex > -1 And e.ColumnIndex <> 0 Then
             Dim pIDn = DataGridView2.Rows(e.RowIndex).Cells(1).Value
             ' The expanded row is collapsed before the edit dialog opens.
             If pBacRowId <> -1 Then pakiChildGridn()
@@ -256,7 +256,7 @@ Public Class Jrogtagorcox
                             Exit Sub
                         End If
                         lPaytarumVoch = "UPDATE [WaterMeter] SET Օperate = True WHERE WaterUserID = " + mID.ToString() + ";"
-                        Vovqdatar = MutqagriBazayum(lPaytarumVoch)
+                        MutqagriBazayum(lPaytarumVoch)
                     End If
                 Next
                 If Vovqdatar = 0 Then

@@ -510,7 +510,7 @@ Module Module_Himnakan
                     Dim QanakGumar As ImClacner.ClasQanakGumar
 
                     'Բաժանորդի անունը
-                    .Cells(pIndex, 1).Value = RowI(4).ToString & " " & RowI(3).ToString
+                    .Cells(pIndex, 1).Value = RowI(3).ToString & " " & RowI(4).ToString
 
                     .Cells(pIndex, 2).Value = RowI(1).ToString & " " & RowI(2).ToString
                     .Cells(pIndex, 3).Value = JrachaperTvyalner(CLng(RowI(0).ToString))

@@ -160,8 +160,8 @@ Public Class ReportsOpshi
                 ' follow the SELECT list order. Reordering either one shifts every value into the
                 ' wrong column.
                 pGrid.Rows(SHaxoxIndex).Cells(0).Value = S_LeghatomsDataRow.Item(0).ToString
-                pGrid.Rows(SHaxoxIndex).Cells(1).Value = S_LeghatomsDataRow.Item(1).ToString & " " & S_LeghatomsDataRow.Item(2).ToString
-                pGrid.Rows(SHaxoxIndex).Cells(2).Value = S_LeghatomsDataRow.Item(3).ToString & " " & S_LeghatomsDataRow.Item(4).ToString
+                pGrid.Rows(SHaxoxIndex).Cells(1).Value = S_LeghatomsDataRow.Item(3).ToString & " " & S_LeghatomsDataRow.Item(4).ToString
+                pGrid.Rows(SHaxoxIndex).Cells(2).Value = S_LeghatomsDataRow.Item(1).ToString & " " & S_LeghatomsDataRow.Item(2).ToString
                 pGrid.Rows(SHaxoxIndex).Cells(3).Value = JrachaperTvyalner(CLng(S_LeghatomsDataRow.Item(0).ToString))
 
                 Dim OdoJ As ImClacner.ClasQanakGumar = IDCaxsPartq(CLng(S_LeghatomsDataRow.Item(0).ToString), CDate(amsativ))

@@ -1,0 +1,45 @@
+Imports System.IO
+Imports System.Threading
+
+Public Class ExcelTests
+    ' The program's export of a grid: header row, one row per grid row (values with a leading
+    ' space), and the totals line with its =SUM formulas, written by the Excel stand-in when the
+    ' export makes it visible. The culture the export switches is put back at the end.
+    <Fact>
+    Public Sub OutTvyalnerExcel_WritesHeaderRowsAndTotals()
+        Dim pDGV As New DataGridView
+        For Each pAnun As String In {"ID", "Name", "Amsativ", "WaterExpense", "money"}
+            pDGV.Columns.Add(pAnun, "h" & pAnun)
+        Next
+        pDGV.Columns("ID").Visible = False
+        pDGV.AllowUserToAddRows = False
+        pDGV.Rows.Add(1, "Ա", "01/02/2020", 5, 100)
+        pDGV.Rows.Add(2, "Բ", "01/02/2020", 7, 140)
+
+        Dim OldCI = Thread.CurrentThread.CurrentCulture
+        Dim OldOut = Console.Out
+        Dim pGrac As New StringWriter
+        Console.SetOut(pGrac)
+        Try
+            OutTvyalnerExcel(pDGV, True)
+        Finally
+            Console.SetOut(OldOut)
+        End Try
+
+        Assert.Equal({"hName" & vbTab & "hAmsativ" & vbTab & "hWaterExpense" & vbTab & "hmoney",
+                      " Ա" & vbTab & " 01/02/2020" & vbTab & " 5" & vbTab & " 100",
+                      " Բ" & vbTab & " 01/02/2020" & vbTab & " 7" & vbTab & " 140",
+                      "Ընդ." & vbTab & vbTab & "=SUM(C2:C3)" & vbTab & "=SUM(D2:D3)"},
+                     pGrac.ToString.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Same(OldCI, Thread.CurrentThread.CurrentCulture)
+    End Sub
+
+    <Fact>
+    Public Sub TextBoxDate_DateText_RoundTrip()
+        Dim pDate As New TextBoxDate
+        pDate.DateText = "5"
+        Assert.Equal("05", pDate.DateText)
+        pDate.DateText = "12"
+        Assert.Equal("12", pDate.DateText)
+    End Sub
+End Class

@@ -1,5 +1,13 @@
-' Placeholder until the form is written.
+''' <summary>
+''' The filter of the monthly payments list. ReportsOpshi attaches its handler to ButtonFilter and
+''' reads the boxes by their index in Controls, so the designer's Controls.Add order must stay as it
+''' is.
+''' </summary>
 Public Class JeportFind
-    Inherits Form
-    Friend WithEvents ButtonFilter As New Button
+
+    Private Sub JeportFind_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The address list offers the subscribers' addresses; any text can still be typed.
+        CucakHascenern(ComboBox1)
+    End Sub
+
 End Class

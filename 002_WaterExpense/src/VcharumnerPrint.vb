@@ -1,5 +1,12 @@
-' Placeholder until the form is written.
+''' <summary>
+''' The receipt list. VcharumnerAddEdit adds a row to DataGridView2 of the default instance for every
+''' payment saved with its print box checked; the rows stay until the form is closed.
+''' </summary>
 Public Class VcharumnerPrint
-    Inherits Form
-    Friend WithEvents DataGridView2 As New DataGridView
+
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+        ' The grid is filled by hand, so no totals row.
+        OutTvyalnerExcel(DataGridView2, False)
+    End Sub
+
 End Class

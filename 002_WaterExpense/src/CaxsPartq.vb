@@ -218,12 +218,13 @@ Public Class CaxsPartq
     End Sub
 
     Private Sub DelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelToolStripMenuItem.Click
-        Dim msDataGridView1 As System.Windows.Forms.DataGridView = sender.Owner.SourceControl
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim msDataGridView1 As System.Windows.Forms.DataGridView = DataGridView2
         ' The menu's top-left corner is where it was opened, so a hit test there finds the clicked
         ' cell. A click outside any cell exits.
         Dim cms As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim cp As Point = msDataGridView1.PointToClient(cms)
-        Dim ht As DataGridView.HitTestInfo = sender.Owner.SourceControl.HitTest(cp.X, cp.Y)
+        Dim ht As DataGridView.HitTestInfo = msDataGridView1.HitTest(cp.X, cp.Y)
         If ht.ColumnIndex < 0 OrElse ht.RowIndex < 0 Then
             Exit Sub
         End If
@@ -269,10 +270,11 @@ Public Class CaxsPartq
     End Sub
 
     Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
-        Dim msDataGridView1 As System.Windows.Forms.DataGridView = sender.Owner.SourceControl
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim msDataGridView1 As System.Windows.Forms.DataGridView = DataGridView2
         Dim cms As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim cp As Point = msDataGridView1.PointToClient(cms)
-        Dim ht As DataGridView.HitTestInfo = sender.Owner.SourceControl.HitTest(cp.X, cp.Y)
+        Dim ht As DataGridView.HitTestInfo = msDataGridView1.HitTest(cp.X, cp.Y)
         If ht.ColumnIndex < 0 OrElse ht.RowIndex < 0 Then
             Exit Sub
         End If

@@ -30,6 +30,10 @@ Public Class CucmunqAddEdit
     End Sub
 
     Private Sub CucmunqAddEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono takes the anchored distances when the form is already collapsed (Zroyakan), so
+        ' bottom-anchored buttons would come back below the form; they keep the designer's place.
+        Button1.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+        Button2.Anchor = AnchorStyles.Top Or AnchorStyles.Left
         ' Setting the date raises ValueChanged and reloads for the current number; the field is
         ' cleared and the form collapsed after it.
         DateTimePicker1.Value = Format(Date.Now, "dd/MM/yyyy")

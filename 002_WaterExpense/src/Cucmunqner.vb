@@ -266,12 +266,13 @@ Public Class Cucmunqner
 
     Private Sub DelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DelToolStripMenuItem.Click
         Dim Rez As Int32
-        Dim datgr As DataGridView = sender.Owner.SourceControl
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim datgr As DataGridView = DataGridView2
         ' The menu's top-left corner stands in for the click point. When that point is not over a
         ' cell, nothing is deleted.
         Dim pozicia As Point = New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim res As Point = datgr.PointToClient(pozicia)
-        Dim hti As DataGridView.HitTestInfo = CType(sender.Owner.SourceControl, DataGridView).HitTest(res.X, res.Y)
+        Dim hti As DataGridView.HitTestInfo = datgr.HitTest(res.X, res.Y)
         If Not (hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0) Then
             ' Mkrcoxakanum
             Exit Sub

@@ -202,10 +202,11 @@ Public Class Vcharumner
 
         ' The menu's top-left corner, converted to grid coordinates, is taken as the clicked
         ' point. Nothing happens unless it lands on a data cell.
-        Dim tDG As DataGridView = sender.owner.SourceControl
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim tDG As DataGridView = DataGridView2
         Dim tMPoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim pPoint = tDG.PointToClient(tMPoint)
-        Dim hti As DataGridView.HitTestInfo = CType(sender.Owner.SourceControl(), DataGridView).HitTest(pPoint.X, pPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = tDG.HitTest(pPoint.X, pPoint.Y)
 
         Select Case hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0
             Case False
@@ -257,10 +258,11 @@ Public Class Vcharumner
     End Sub
 
     Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
-        Dim tDG As DataGridView = sender.owner.SourceControl
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim tDG As DataGridView = DataGridView2
         Dim tMPoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim pPoint = tDG.PointToClient(tMPoint)
-        Dim hti As DataGridView.HitTestInfo = CType(sender.Owner.SourceControl(), DataGridView).HitTest(pPoint.X, pPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = tDG.HitTest(pPoint.X, pPoint.Y)
         Select Case hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0
             Case False
 

@@ -29,6 +29,12 @@ Public Class VcharumnerAddEdit
 
     Private Sub VcharumnerAddEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim SapqiHamar As String
+        ' Mono takes the anchored distances when the form is already collapsed (Zroyakan), so
+        ' bottom-anchored buttons and group would come back below the form; they keep the
+        ' designer's place.
+        Me.Button1.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+        Me.Button2.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+        Me.GroupBox1.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         ' Changing the date raises ValueChanged. In add mode that runs a lookup with the
         ' still-empty number.
         Me.DateTimePicker1.Value = Format(Date.Now(), "dd/MM/yyyy")

@@ -1,0 +1,150 @@
+Imports System.Reflection
+
+' Shared by the readings, charges and payments tests.
+Friend Module Dialogner
+    Public ReadOnly Formner As Global.Water_Expense.My.MyProject.MyForms = Global.Water_Expense.My.MyProject.Forms
+
+    ' Runs pBacel, which shows a T with ShowDialog; a timer hands it to pLracru, then closes it.
+    Public Sub Modal(Of T As Form)(ByVal pBacel As Action, ByVal pLracru As Action(Of T))
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim D = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                                If D Is Nothing Then Return
+                                tm.Stop()
+                                pLracru(D)
+                                If D.Visible Then D.Close()
+                            End Sub
+        tm.Start()
+        Try
+            pBacel()
+        Finally
+            tm.Dispose()
+        End Try
+    End Sub
+
+    ' Clicks (mouse down) row pRow of the UserID picker that pButton opens.
+    Public Sub Yntrel(ByVal pButton As Button, ByVal pRow As Integer)
+        Modal(Of UserID)(Sub() pButton.PerformClick(),
+            Sub(U) GetType(DataGridView).GetMethod("OnCellMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(U.DataGridView1,
+                       {New DataGridViewCellMouseEventArgs(1, pRow, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))}))
+    End Sub
+
+    ' A right click on row pRow as the lists handle it, then a click on pItem.
+    Public Sub Menu(ByVal G As DataGridView, ByVal M As ContextMenuStrip, ByVal pRow As Integer, ByVal pItem As ToolStripItem)
+        G.Rows(pRow).Selected = True
+        Dim r = G.GetCellDisplayRectangle(1, pRow, False)
+        M.Show(G, r.X + 3, r.Y + 3)
+        pItem.PerformClick()
+    End Sub
+
+    Public Function Grid(ByVal L As Form) As DataGridView
+        Return L.Controls.OfType(Of DataGridView)().First()
+    End Function
+
+    Public Function Syun(ByVal L As Form, ByVal pSyun As String) As String
+        Return String.Join(" ", Grid(L).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(pSyun).FormattedValue.ToString))
+    End Function
+
+    Public Function Arjeq(ByVal pSQL As String) As String
+        Return New ClassDataUtil().VeradarcruArgeqn(pSQL, "n")
+    End Function
+End Module
+
+' Meter readings, opened from FormMain as the menu does.
+Public Class ReadingsTests
+    ' Subscriber 1, meters from 100 and 50; tariff 100 from January 2020, 150 from March.
+    Private Function Bacel() As Cucmunqner
+        NewDatabase()
+        Exec("INSERT INTO WaterUsers (FirstName, LastName, Address, Apartment) VALUES ('Արամ', 'Պետրոսյան', 'Աբովյան', '1')")
+        Exec("INSERT INTO WaterMeter (WaterUserID, Code, Pointer) VALUES (1, 'A-1', 100), (1, 'A-2', 50)")
+        Exec("INSERT INTO Tariff (Gumar, Amsativ) VALUES (100, '2020-01-01'), (150, '2020-03-01')")
+        Formner.FormMain.Show()
+        Formner.FormMain.ToolStripMenuItem1.PerformClick()
+        Return Formner.Cucmunqner
+    End Function
+
+    Private Function Partqer() As String
+        Return Arjeq("SELECT group_concat(printf('%s %g %g', Amsativ, WaterExpense, money), '; ') AS n FROM (SELECT * FROM Debts ORDER BY Amsativ)")
+    End Function
+
+    Private Sub Grancel(ByVal D As CucmunqAddEdit, ByVal pOr As Date, ByVal p1 As String, ByVal p2 As String)
+        D.DateTimePicker1.Value = pOr
+        D.Panel1.Controls("pArgeq0").Text = p1
+        D.Panel1.Controls("pArgeq1").Text = p2
+        D.Button1.PerformClick()
+    End Sub
+
+    ' March's readings write March's charge at its tariff; a February reading below the start is
+    ' refused; February's readings are charged at 100 and March repriced for what is left.
+    <Fact>
+    Public Sub Add_ReadingsWriteCharges_NextMonthRepriced()
+        Dim L = Bacel()
+        Dim Anun As String = "", Naxkin As String = "", Ereva As Boolean
+        Try
+            Dim sms = WithMessages(Sub() Modal(Of CucmunqAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
+                Sub(D)
+                    D.DateTimePicker1.Value = New Date(2020, 3, 15)
+                    Yntrel(D.Button1ll, 0)
+                    Anun = D.txtHamar.Text & " " & D.labAzganun.Text
+                    Naxkin = D.Panel1.Controls("pNaxqinArgeq0").Text & " " & D.Panel1.Controls("pNaxqinArgeq1").Text
+                    Ereva = D.ClientRectangle.Contains(D.Button1.Bounds)
+                    Grancel(D, New Date(2020, 3, 15), "130", "60")
+                    D.txtHamar.Text = "1" : D.CuycTurBazayic(1)
+                    Grancel(D, New Date(2020, 2, 10), "90", "55")
+                    Grancel(D, New Date(2020, 2, 10), "110", "55")
+                End Sub))
+            Assert.Equal("1 Պետրոսյան", Anun)
+            Assert.Equal("100 50", Naxkin)
+            Assert.True(Ereva) ' the save button is within the expanded form
+            Assert.Equal({"Ջրաչափի ցուցմունքը չի կարող փոքր լինել նախորդ ցուցմունքից:"}, sms)
+            Assert.Equal("2020-02-10 15 1500; 2020-03-15 25 3750", Partqer())
+            Assert.Equal("130 60 110 55", Arjeq("SELECT group_concat(printf('%g', Cucmunq), ' ') AS n FROM Cucmunqner"))
+        Finally
+            Formner.CucmunqAddEdit.Dispose()
+            Formner.FormMain.Close()
+        End Try
+    End Sub
+
+    ' The list opens on this month (removed subscribers left out); then previous month, all, this month.
+    <Fact>
+    Public Sub Filters_MonthPreviousAll()
+        NewDatabase()
+        Dim Ays As String = Format(Date.Today, "yyyy-MM-01"), Naxord As String = Format(Date.Today.AddMonths(-1), "yyyy-MM-01")
+        Exec("INSERT INTO WaterUsers (LastName, Օperate) VALUES ('Պետրոսյան', False), ('Պողոսյան', True)")
+        Exec("INSERT INTO WaterMeter (WaterUserID, Code) VALUES (1, 'A-1'), (2, 'B-1')")
+        Exec("INSERT INTO Cucmunqner (WaterMeterID, Cucmunq, Amsativ) VALUES (1, 10, '2019-05-02'), (1, 20, '" & Naxord & "'), (1, 30, '" & Ays & "'), (2, 40, '" & Ays & "')")
+        Formner.FormMain.Show()
+        Formner.FormMain.ToolStripMenuItem1.PerformClick()
+        Dim L = Formner.Cucmunqner
+        Try
+            Assert.Equal("30", Syun(L, "Cucmunq"))
+            L.mnuNaxordAmis.PerformClick()
+            Assert.Equal("20", Syun(L, "Cucmunq"))
+            L.BolornToolStripMenuItem.PerformClick()
+            Assert.Equal("10 20 30", Syun(L, "Cucmunq"))
+            L.AmsovToolStripMenuItem.PerformClick()
+            Assert.Equal("30", Syun(L, "Cucmunq"))
+        Finally
+            Formner.FormMain.Close()
+        End Try
+    End Sub
+
+    ' Issue 10: deleting a reading of 10 February removes both meters' February readings and
+    ' charge, and reprices March from the meters' start at March's own tariff (40 at 150).
+    <Fact>
+    Public Sub Delete_DayBelow13_RemovesChargeAndRepricesNextMonth()
+        Dim L = Bacel()
+        Exec("INSERT INTO Cucmunqner (WaterMeterID, Cucmunq, Amsativ) VALUES (1, 110, '2020-02-10'), (2, 55, '2020-02-10'), (1, 130, '2020-03-15'), (2, 60, '2020-03-15')")
+        Exec("INSERT INTO Debts (WaterUserID, WaterExpense, money, Amsativ) VALUES (1, 15, 1500, '2020-02-10'), (1, 25, 3750, '2020-03-15')")
+        Try
+            L.BolornToolStripMenuItem.PerformClick()
+            Dim sms = WithMessages(Sub() Menu(Grid(L), L.ContextMenuStrip1, 1, L.DelToolStripMenuItem))
+            Assert.Empty(sms)
+            Assert.Equal("130 60", Arjeq("SELECT group_concat(printf('%g', Cucmunq), ' ') AS n FROM Cucmunqner"))
+            Assert.Equal("2020-03-15 40 6000", Partqer())
+            Assert.Equal("130 60", Syun(L, "Cucmunq"))
+        Finally
+            Formner.FormMain.Close()
+        End Try
+    End Sub
+End Class

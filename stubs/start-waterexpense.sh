@@ -3,7 +3,7 @@
 # under Mono with what Windows would give it. The registry key that Main opens (Mono keeps the
 # registry under ~/.mono), a dd/MM/yyyy short date (en_GB: Mono does not read sShortDate from
 # that key, and the C library gets the locale too), paths joined with "\" (MONO_IOMAP), GetWindowRect (libuser32.so beside the exe)
-# and a viewer for JurHelp.chm (xchm as the handler that xdg-open, Mono's shell, starts).
+# and a viewer for JurHelp.chm (xchm, started through xdg-open).
 # Headless: xvfb-run -a bash stubs/start-waterexpense.sh
 set -e
 root=$(cd "$(dirname "$0")/.." && pwd)
@@ -19,5 +19,11 @@ fi
 if command -v xchm >/dev/null && command -v xdg-mime >/dev/null; then
     xdg-mime default xchm.desktop application/vnd.ms-htmlhelp
 fi
-cd "$out"
-LANG=en_GB.UTF-8 MONO_IOMAP=all exec mono WaterExpense.exe "$@"
+# Help opens the bare name JurHelp.chm. Mono's Process.Start does not hand a document to
+# xdg-open here; it runs the name from the current folder. So the program runs from a folder
+# where JurHelp.chm is a launcher handing the real help file to xdg-open (xchm).
+mkdir -p "$out/host"
+printf '#!/bin/sh\nexec xdg-open "%s/JurHelp.chm"\n' "$out" > "$out/host/JurHelp.chm"
+chmod +x "$out/host/JurHelp.chm"
+cd "$out/host"
+LANG=en_GB.UTF-8 MONO_IOMAP=all exec mono "$out/WaterExpense.exe" "$@"

@@ -84,8 +84,10 @@ Public Class FormMain
 
     Private Sub mnuArxiv_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuArxiv.Click
         Dim Arxiv_DBPath As String
-        Arxiv_DBPath = New IO.FileInfo(Application.ExecutablePath).DirectoryName
-        ' The database is expected in the same folder as the executable.
+        ' The file the connection opens: |DataDirectory| is the AppDomain's DataDirectory when it
+        ' is set, else the executable's folder.
+        Arxiv_DBPath = AppDomain.CurrentDomain.GetData("DataDirectory")
+        If Arxiv_DBPath = "" Then Arxiv_DBPath = New IO.FileInfo(Application.ExecutablePath).DirectoryName
         Arxiv_DBPath = Arxiv_DBPath & "\WEDB.mdb"
 
         If Not File.Exists(Arxiv_DBPath) Then

@@ -144,6 +144,11 @@ Public Class Jrogtagorcox
         ' Each call binds a new DataTable. Unbound cells such as "nksx" are not kept across the
         ' rebind.
         DataGridView2.DataSource = Populate(pDG_SQL)
+        ' Mono formats an image cell with no value as Nothing, not as the column's Image, so each
+        ' row gets the image itself (the Excel export and the painting both need it).
+        For Each pTox As DataGridViewRow In DataGridView2.Rows
+            pTox.Cells(0).Value = My.Resources.Plus16
+        Next
         DataGridView2.Refresh()
         ' The count matches the bound rows, because AllowUserToAddRows is off and there is no
         ' extra new row.
@@ -210,14 +215,13 @@ Public Class Jrogtagorcox
     End Sub
     'Պատճենահանել Խմբագրել ջնջել և ցուցադրել տարբերակը գրիդի երկու ստորին սյունակների տարածքում
     Private Sub EditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
-        ' sender is late-bound. Its Owner is the context menu, and SourceControl is the grid the
-        ' menu was opened on.
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         ' The menu is opened at the mouse position, so its top-left corner, converted to grid
         ' coordinates, hits the cell that was right-clicked.
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             ' Cells(1) is the ID column. Column 0 holds the expand image.
             UsersAddEdit.pXmbagrum = Val(DataGridView2.Rows(hti.RowIndex).Cells(1).Value)
@@ -229,10 +233,11 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub DelToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DelToolStripMenuItem.Click
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             Dim FormAyoVoch As New FormAyoVoch
             FormAyoVoch.Lab_MMS.Text = "Ցանկանում ե՞ք հեռացնել տվյալը"
@@ -278,10 +283,11 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             UsersAddEdit.pXmbagrum = Val(DataGridView2.Rows(hti.RowIndex).Cells(1).Value)
             UsersAddEdit.pZapros = pZapros
@@ -332,14 +338,15 @@ Public Class Jrogtagorcox
                     ' The parent row grows to the panel height plus one line so the panel fits
                     ' under the row's own text. Example: 3 meters give 89 + 23 = 112.
                     DataGridView2.Rows(e.RowIndex).Height = PanelTvyalner.Height + 23
-                    DataGridView2.Rows(e.RowIndex).Cells(0).Value = My.Resources.Minus
+                    ' Mono cannot paint or format an Icon in an image cell: a Bitmap of it.
+                    DataGridView2.Rows(e.RowIndex).Cells(0).Value = My.Resources.Minus.ToBitmap()
                     PanelTvyalner.Visible = True
                 Else
                     ' Փակում ենք
                     TextCell1.Value = ""
                     PanelTvyalner.Visible = False
                     DataGridView2.Rows(e.RowIndex).Height = 22
-                    DataGridView2.Rows(e.RowIndex).Cells(0).Value = My.Resources.Plus9
+                    DataGridView2.Rows(e.RowIndex).Cells(0).Value = My.Resources.Plus9.ToBitmap()
                 End If
             End If
         Else
@@ -413,7 +420,7 @@ Public Class Jrogtagorcox
             Dim TextCell1 As DataGridViewTextBoxCell = DataGridView2.Rows(pBacRowId).Cells(7)
             TextCell1.Value = ""
             DataGridView2.Rows(pBacRowId).Height = 22
-            DataGridView2.Rows(pBacRowId).Cells(0).Value = My.Resources.Plus9
+            DataGridView2.Rows(pBacRowId).Cells(0).Value = My.Resources.Plus9.ToBitmap()
             PanelTvyalner.Visible = False
         Catch ex As Exception
         End Try
@@ -546,10 +553,11 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuJrCucmunq_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJrCucmunq.Click
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             Cucmunqner.MdiParent = Water_Expense.FormMain
             Cucmunqner.Show()
@@ -561,10 +569,11 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuJrCaxsPartq_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJrCaxsPartq.Click
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             CaxsPartq.MdiParent = Water_Expense.FormMain
             CaxsPartq.Show()
@@ -573,10 +582,11 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuVcharumner_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVcharumner.Click
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             Vcharumner.MdiParent = Water_Expense.FormMain
             Vcharumner.Show()
@@ -585,10 +595,11 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuJrPartqGer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJrPartqGer.Click
-        Dim DGV As DataGridView = sender.Owner.SourceControl()
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
         Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DirectCast(sender.Owner.SourceControl, DataGridView).HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             ReportsPartker.MdiParent = Water_Expense.FormMain
             ReportsPartker.Show()

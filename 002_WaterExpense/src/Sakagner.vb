@@ -171,10 +171,11 @@ Public Class Sakagner
 
         ' The menu opens at the cursor, so its top-left corner, turned into grid coordinates,
         ' finds the cell that was right-clicked. Clicks outside a cell do nothing.
-        Dim pDGV As DataGridView = CType(sender.Owner.SourceControl, DataGridView)
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim pDGV As DataGridView = DataGridView2
         Dim pPoint As Point = pDGV.PointToClient(New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top))
 
-        Dim info As DataGridView.HitTestInfo = CType(sender.Owner.SourceControl, DataGridView).HitTest(pPoint.X, pPoint.Y)
+        Dim info As DataGridView.HitTestInfo = pDGV.HitTest(pPoint.X, pPoint.Y)
         If info.ColumnIndex < 0 OrElse info.RowIndex < 0 Then
             Exit Sub
         End If
@@ -216,10 +217,11 @@ Public Class Sakagner
 
     Private Sub DelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelToolStripMenuItem.Click
 
-        Dim pDGV As DataGridView = CType(sender.Owner.SourceControl, DataGridView)
+        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
+        Dim pDGV As DataGridView = DataGridView2
         Dim pPoint As Point = pDGV.PointToClient(New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top))
 
-        Dim info As DataGridView.HitTestInfo = CType(sender.Owner.SourceControl, DataGridView).HitTest(pPoint.X, pPoint.Y)
+        Dim info As DataGridView.HitTestInfo = pDGV.HitTest(pPoint.X, pPoint.Y)
         If info.ColumnIndex < 0 OrElse info.RowIndex < 0 Then
             Exit Sub
         End If

@@ -13,7 +13,8 @@ dotnet build -v q -nologo "$root/002_WaterExpense/src/WaterExpense.vbproj" >&2
 mkdir -p "$HOME/.mono/registry/CurrentUser/control panel/international"
 # Mono's console writes UTF-8 (the Excel stand-in's Armenian) only when the C library knows the locale.
 if ! locale -a 2>/dev/null | grep -qi '^en_GB.utf-\?8$'; then
-    [ -d "$HOME/.locale/en_GB.UTF-8" ] || localedef -i en_GB -f UTF-8 "$HOME/.locale/en_GB.UTF-8"
+    mkdir -p "$HOME/.locale"
+    [ -d "$HOME/.locale/en_GB.UTF-8" ] || localedef -i en_GB -f UTF-8 "$HOME/.locale/en_GB.UTF-8" || true
     export LOCPATH="$HOME/.locale"
 fi
 if command -v xchm >/dev/null && command -v xdg-mime >/dev/null; then

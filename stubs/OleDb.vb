@@ -134,11 +134,6 @@ Namespace Global.System.Data.OleDb
         Public Property OleDbType As OleDbType
         Public Property Value As Object
 
-        Public Sub New(ByVal pName As String, ByVal pValue As Object)
-            ParameterName = pName
-            Value = pValue
-        End Sub
-
         Public Sub New(ByVal pName As String, ByVal pType As OleDbType)
             ParameterName = pName
             OleDbType = pType
@@ -175,18 +170,11 @@ Namespace Global.System.Data.OleDb
             Add = New OleDbParameter(pName, pType)
             Add(Add)
         End Function
-
-        Public Function AddWithValue(ByVal pName As String, ByVal pValue As Object) As OleDbParameter
-            AddWithValue = New OleDbParameter(pName, pValue)
-            Add(AddWithValue)
-        End Function
     End Class
 
     ' The rows are read at once, so that no SQLite read lock stays open while the caller writes
     ' through another connection, as Jet allows. Item throws when there is no current row.
     Public Class OleDbDataReader
-        Implements IDisposable
-
         Private ReadOnly Toxer As New DataTable
         Private Tox As Integer = -1
 
@@ -208,22 +196,11 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal pIndex As Integer) As Object
-            Get
-                Return Toxer.Rows(Tox)(pIndex)
-            End Get
-        End Property
-
         Public Sub Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
     Public Class OleDbDataAdapter
-        Implements IDisposable
-
         Public Property SelectCommand As OleDbCommand
 
         Public Sub New()
@@ -245,9 +222,6 @@ Namespace Global.System.Data.OleDb
                 If pBac Then SelectCommand.Connection.Close()
             End Try
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     ' Jet's MONTH() and YEAR() of a stored date.

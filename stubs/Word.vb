@@ -5,30 +5,22 @@ Namespace Global.Microsoft.Office.Interop.Word
 
     Public Enum WdExportFormat
         wdExportFormatPDF = 17
-        wdExportFormatXPS = 18
     End Enum
 
     Public Enum WdExportOptimizeFor
         wdExportOptimizeForPrint = 0
-        wdExportOptimizeForOnScreen = 1
     End Enum
 
     Public Enum WdExportRange
         wdExportAllDocument = 0
-        wdExportSelection = 1
-        wdExportCurrentPage = 2
-        wdExportFromTo = 3
     End Enum
 
     Public Enum WdExportItem
         wdExportDocumentContent = 0
-        wdExportDocumentWithMarkup = 7
     End Enum
 
     Public Enum WdExportCreateBookmarks
         wdExportCreateNoBookmarks = 0
-        wdExportCreateHeadingBookmarks = 1
-        wdExportCreateWordBookmarks = 2
     End Enum
 
     Public Class Application
@@ -52,9 +44,7 @@ Namespace Global.Microsoft.Office.Interop.Word
             If Not System.IO.File.Exists(CStr(FileName)) Then
                 Throw New System.IO.FileNotFoundException("The file was not found.", CStr(FileName))
             End If
-            Dim oDoc As New Document With {.FullName = CStr(FileName)}
-            Add(oDoc)
-            Return oDoc
+            Return Add()
         End Function
 
         Public Overloads Function Add() As Document
@@ -65,8 +55,6 @@ Namespace Global.Microsoft.Office.Interop.Word
     End Class
 
     Public Class Document
-        Public FullName As String = ""
-
         Public Sub Activate()
         End Sub
 
@@ -74,7 +62,6 @@ Namespace Global.Microsoft.Office.Interop.Word
         End Sub
 
         Public Sub SaveAs(FileName As Object, Optional FileFormat As Object = Nothing)
-            FullName = CStr(FileName)
         End Sub
 
         Public Sub ExportAsFixedFormat(OutputFileName As String, ExportFormat As WdExportFormat,

@@ -4,10 +4,11 @@
 ''' </summary>
 Public Class CucmunqFind
 
-    ' The pickers show nothing (custom format " ") until the user sets a date, so the caller's
-    ' Trim(Text) <> "" tells a chosen date from an untouched one.
-    Private Sub DateTimePicker_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged, DateTimePicker1.CloseUp, DateTimePicker2.ValueChanged, DateTimePicker2.CloseUp
-        CType(sender, DateTimePicker).CustomFormat = "dd/MM/yyyy"
+    ' The pickers show nothing (custom format " ") until the user picks a date, so the caller's
+    ' Trim(Text) <> "" tells a chosen date from an untouched one. Opening the calendar counts too,
+    ' as in FindUser: picking the date already held raises no ValueChanged.
+    Private Sub DateTimePicker_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged, DateTimePicker1.DropDown, DateTimePicker2.ValueChanged, DateTimePicker2.DropDown
+        DirectCast(sender, DateTimePicker).CustomFormat = "dd/MM/yyyy"
     End Sub
 
 End Class

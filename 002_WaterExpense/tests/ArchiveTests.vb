@@ -32,7 +32,7 @@ Public Class ArchiveTests
     <Fact>
     Public Sub Exit_EndsTheProgram()
         NewDatabase()
-        Dim M = Dzever.FormMain
+        Dim M = Formner.FormMain
         Dim pMnac As Boolean = False
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()

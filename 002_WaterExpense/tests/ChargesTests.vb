@@ -27,7 +27,7 @@ Public Class ChargesTests
             Assert.Equal("1 12 1800", Partqer())
             Assert.Equal("1800", Syun(L, "money"))
 
-            Modal(Of CaxsPartqAddEdit)(Sub() Menu(Grid(L), L.ContextMenuStrip1, 0, L.EditToolStripMenuItem),
+            Modal(Of CaxsPartqAddEdit)(Sub() Menu(Cank(L), L.ContextMenuStrip1, 0, L.EditToolStripMenuItem),
                 Sub(D)
                     Bacvac = D.txtHamar.Text & " " & D.txtQanak.Text & " " & D.txtGumar.Text
                     D.txtGumar.Text = "2000"
@@ -38,7 +38,7 @@ Public Class ChargesTests
             Assert.Equal("False", Heto) ' edit mode closes
             Assert.Equal("1 12 2000", Partqer())
 
-            sms = WithMessages(Sub() Menu(Grid(L), L.ContextMenuStrip1, 0, L.DelToolStripMenuItem))
+            sms = WithMessages(Sub() Menu(Cank(L), L.ContextMenuStrip1, 0, L.DelToolStripMenuItem))
             Assert.Empty(sms)
             Assert.Equal("", Partqer())
             Assert.Equal("Քանակը: 0", L.Label_Qanak.Text)

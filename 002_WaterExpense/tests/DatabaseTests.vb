@@ -72,14 +72,14 @@ Public Class DatabaseTests
     <Fact>
     Public Sub DateLiteral_DayAboveTwelveReadsDayFirst()
         NewDatabase()
-        Global.Water_Expense.My.MyProject.Forms.Sakagner.Show()
+        Formner.Sakagner.Show()
         Dim F As New SakagnerAddEdit
         F.Show()
         F.DateTimePicker1.Value = #5/13/2024#
         F.TextBox2.Text = "150"
         F.Button1.PerformClick()
         F.Close()
-        Global.Water_Expense.My.MyProject.Forms.Sakagner.Close()
+        Formner.Sakagner.Close()
 
         Dim CDU As New ClassDataUtil
         Assert.Equal("150", CDU.VeradarcruArgeqn("Select Gumar From Tariff Where Amsativ = #13/05/2024#", "Gumar"))

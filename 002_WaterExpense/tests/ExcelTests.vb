@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Threading
 
 Public Class ExcelTests
@@ -17,20 +16,11 @@ Public Class ExcelTests
         pDGV.Rows.Add(2, "Բ", "01/02/2020", 7, 140)
 
         Dim OldCI = Thread.CurrentThread.CurrentCulture
-        Dim OldOut = Console.Out
-        Dim pGrac As New StringWriter
-        Console.SetOut(pGrac)
-        Try
-            OutTvyalnerExcel(pDGV, True)
-        Finally
-            Console.SetOut(OldOut)
-        End Try
-
         Assert.Equal({"hName" & vbTab & "hAmsativ" & vbTab & "hWaterExpense" & vbTab & "hmoney",
                       " Ա" & vbTab & " 01/02/2020" & vbTab & " 5" & vbTab & " 100",
                       " Բ" & vbTab & " 01/02/2020" & vbTab & " 7" & vbTab & " 140",
                       "Ընդ." & vbTab & vbTab & "=SUM(C2:C3)" & vbTab & "=SUM(D2:D3)"},
-                     pGrac.ToString.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+                     Excel(Sub() OutTvyalnerExcel(pDGV, True)))
         Assert.Same(OldCI, Thread.CurrentThread.CurrentCulture)
     End Sub
 

@@ -1,7 +1,5 @@
 ' The find forms and the receipt list, each through the form that opens it.
 Public Class FindTests
-    Private ReadOnly Forms As Global.Water_Expense.My.MyProject.MyForms = Global.Water_Expense.My.MyProject.Forms
-
     ' Three subscribers: 1 Պետրոսյան Արամ, 2 Պողոսյան Վահե, 3 Սարգսյան Արամ.
     Private Sub Bajanordner()
         NewDatabase()
@@ -13,16 +11,11 @@ Public Class FindTests
     ' Shows the list in FormMain as the menu does, clicks its Find button and returns the find form
     ' it opened.
     Private Function Bacel(Of T As Form)(ByVal L As Form, ByVal pKochak As Action) As T
-        Forms.FormMain.Show()
-        L.MdiParent = Forms.FormMain
+        Formner.FormMain.Show()
+        L.MdiParent = Formner.FormMain
         L.Show()
         pKochak()
-        Return Forms.FormMain.MdiChildren.OfType(Of T)().Last()
-    End Function
-
-    Private Function Syun(ByVal L As Form, ByVal pSyun As String) As String()
-        Dim G As DataGridView = L.Controls.OfType(Of DataGridView)().First()
-        Return G.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(pSyun).Value.ToString).ToArray()
+        Return Formner.FormMain.MdiChildren.OfType(Of T)().Last()
     End Function
 
     ' One condition of the query builder: field (by its SQL name), operator and value, then ButtonMutq.
@@ -46,7 +39,7 @@ Public Class FindTests
             Assert.Equal({"money > 100", "And", "LastName LIKE '%Պ%'"}, F.ListBox1.Items.Cast(Of ImClacner.MyCucakEl).Select(Function(x) x.ID).ToArray())
             F.ButtonFilter.PerformClick()
             Assert.True(F.IsDisposed)
-            Assert.Equal({"150", "200"}, Syun(L, "money"))
+            Assert.Equal({"150", "200"}, Toxer(Cank(L), "money"))
         Finally
             L.Close()
         End Try
@@ -65,7 +58,7 @@ Public Class FindTests
             F.RadioButtonOr.Checked = True
             Mutq(F, "LastName", "LIKE", "Սարգ")
             F.ButtonFilter.PerformClick()
-            Assert.Equal({"100", "70"}, Syun(L, "money"))
+            Assert.Equal({"100", "70"}, Toxer(Cank(L), "money"))
         Finally
             L.Close()
         End Try
@@ -83,13 +76,13 @@ Public Class FindTests
             Dim F = Bacel(Of CucmunqFind)(L, Sub() L.ToolStripButton1.PerformClick())
             F.TextBox2.Text = "Պող"
             F.ButtonFilter.PerformClick()
-            Assert.Equal({"20", "30"}, Syun(L, "Cucmunq"))
+            Assert.Equal({"20", "30"}, Toxer(Cank(L), "Cucmunq"))
 
             F = Bacel(Of CucmunqFind)(L, Sub() L.ToolStripButton1.PerformClick())
             F.TextBox2.Text = "Պող"
             F.DateTimePicker1.Value = New Date(2020, 2, 20)
             F.ButtonFilter.PerformClick()
-            Assert.Equal({"30"}, Syun(L, "Cucmunq"))
+            Assert.Equal({"30"}, Toxer(Cank(L), "Cucmunq"))
         Finally
             L.Close()
         End Try
@@ -105,7 +98,7 @@ Public Class FindTests
             Assert.Equal({"Աբովյան", "Թումանյան"}, F.ComboBox1.Items.Cast(Of String).ToArray())
             F.TextBox2.Text = "Պող"
             F.ButtonFilter.PerformClick()
-            Assert.Equal({"2"}, Syun(L, "WaterUsersID"))
+            Assert.Equal({"2"}, Toxer(Cank(L), "WaterUsersID"))
         Finally
             L.Close()
         End Try
@@ -116,7 +109,7 @@ Public Class FindTests
     Public Sub VcharumnerAddEdit_PrintChecked_AddsReceiptRows()
         Bajanordner()
         Exec("INSERT INTO Debts (WaterUserID, WaterExpense, money, Amsativ) VALUES (1, 10, 5000, '2020-01-01')")
-        Dim A = Forms.VcharumnerAddEdit
+        Dim A = Formner.VcharumnerAddEdit
         Try
             A.pXmbagrum = 0
             A.Show()
@@ -127,14 +120,14 @@ Public Class FindTests
                 A.CheckBox1.Checked = True
                 Assert.Empty(WithMessages(Sub() A.Button1.PerformClick()))
             Next
-            Dim G = Forms.VcharumnerPrint.DataGridView2
+            Dim G = Formner.VcharumnerPrint.DataGridView2
             Assert.Equal(2, G.RowCount)
             Dim R = G.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)).ToArray()
             Assert.Equal({"1", "Աբովյան 1", "Պետրոսյան Արամ ", "3000", "2000"}, {R(0), R(1), R(2), R(6), R(8)})
             Assert.Equal("1500", Convert.ToString(G.Rows(1).Cells(8).Value))
         Finally
             A.Dispose()
-            Forms.VcharumnerPrint.Close()
+            Formner.VcharumnerPrint.Close()
         End Try
     End Sub
 End Class

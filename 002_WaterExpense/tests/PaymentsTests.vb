@@ -35,7 +35,7 @@ Public Class PaymentsTests
             Assert.Equal("1 500; 1 1000", Vcharumner())
             Assert.Equal("1000", Syun(L, "money"))
 
-            Modal(Of VcharumnerAddEdit)(Sub() Menu(Grid(L), L.ContextMenuStrip1, 0, L.EditToolStripMenuItem),
+            Modal(Of VcharumnerAddEdit)(Sub() Menu(Cank(L), L.ContextMenuStrip1, 0, L.EditToolStripMenuItem),
                 Sub(D)
                     Cuyc = D.txtHamar.Text & " " & D.txtGumar.Text
                     D.txtGumar.Text = "1200"
@@ -46,7 +46,7 @@ Public Class PaymentsTests
             Assert.Equal("False", Heto) ' edit mode closes
             Assert.Equal("1 500; 1 1200", Vcharumner())
 
-            sms = WithMessages(Sub() Menu(Grid(L), L.ContextMenuStrip1, 0, L.DelToolStripMenuItem))
+            sms = WithMessages(Sub() Menu(Cank(L), L.ContextMenuStrip1, 0, L.DelToolStripMenuItem))
             Assert.Empty(sms)
             Assert.Equal("1 500", Vcharumner())
             Assert.Equal("Քանակը: 0", L.Label_Qanak.Text)

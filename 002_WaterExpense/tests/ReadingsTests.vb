@@ -1,57 +1,14 @@
 Imports System.Reflection
 
-' Shared by the readings, charges and payments tests.
-Friend Module Dialogner
-    Public ReadOnly Formner As Global.Water_Expense.My.MyProject.MyForms = Global.Water_Expense.My.MyProject.Forms
-
-    ' Runs pBacel, which shows a T with ShowDialog; a timer hands it to pLracru, then closes it.
-    Public Sub Modal(Of T As Form)(ByVal pBacel As Action, ByVal pLracru As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim D = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                If D Is Nothing Then Return
-                                tm.Stop()
-                                pLracru(D)
-                                If D.Visible Then D.Close()
-                            End Sub
-        tm.Start()
-        Try
-            pBacel()
-        Finally
-            tm.Dispose()
-        End Try
-    End Sub
-
+' Meter readings, opened from FormMain as the menu does.
+Public Class ReadingsTests
     ' Clicks (mouse down) row pRow of the UserID picker that pButton opens.
-    Public Sub Yntrel(ByVal pButton As Button, ByVal pRow As Integer)
+    Private Sub Yntrel(ByVal pButton As Button, ByVal pRow As Integer)
         Modal(Of UserID)(Sub() pButton.PerformClick(),
             Sub(U) GetType(DataGridView).GetMethod("OnCellMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(U.DataGridView1,
                        {New DataGridViewCellMouseEventArgs(1, pRow, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))}))
     End Sub
 
-    ' A right click on row pRow as the lists handle it, then a click on pItem.
-    Public Sub Menu(ByVal G As DataGridView, ByVal M As ContextMenuStrip, ByVal pRow As Integer, ByVal pItem As ToolStripItem)
-        G.Rows(pRow).Selected = True
-        Dim r = G.GetCellDisplayRectangle(1, pRow, False)
-        M.Show(G, r.X + 3, r.Y + 3)
-        pItem.PerformClick()
-    End Sub
-
-    Public Function Grid(ByVal L As Form) As DataGridView
-        Return L.Controls.OfType(Of DataGridView)().First()
-    End Function
-
-    Public Function Syun(ByVal L As Form, ByVal pSyun As String) As String
-        Return String.Join(" ", Grid(L).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(pSyun).FormattedValue.ToString))
-    End Function
-
-    Public Function Arjeq(ByVal pSQL As String) As String
-        Return New ClassDataUtil().VeradarcruArgeqn(pSQL, "n")
-    End Function
-End Module
-
-' Meter readings, opened from FormMain as the menu does.
-Public Class ReadingsTests
     ' Subscriber 1, meters from 100 and 50; tariff 100 from January 2020, 150 from March.
     Private Function Bacel() As Cucmunqner
         NewDatabase()
@@ -138,7 +95,7 @@ Public Class ReadingsTests
         Exec("INSERT INTO Debts (WaterUserID, WaterExpense, money, Amsativ) VALUES (1, 15, 1500, '2020-02-10'), (1, 25, 3750, '2020-03-15')")
         Try
             L.BolornToolStripMenuItem.PerformClick()
-            Dim sms = WithMessages(Sub() Menu(Grid(L), L.ContextMenuStrip1, 1, L.DelToolStripMenuItem))
+            Dim sms = WithMessages(Sub() Menu(Cank(L), L.ContextMenuStrip1, 1, L.DelToolStripMenuItem))
             Assert.Empty(sms)
             Assert.Equal("130 60", Arjeq("SELECT group_concat(printf('%g', Cucmunq), ' ') AS n FROM Cucmunqner"))
             Assert.Equal("2020-03-15 40 6000", Partqer())

@@ -1,7 +1,4 @@
-Imports System.IO
-Imports System.Reflection
-
-' Shared by the list and report tests.
+' The data of the list and report tests.
 Friend Module Tvyalner
     ' Two active subscribers and a removed one. Balance: 1300 - 800 = 500 and 700 - 1000 = -300.
     Public Sub Lcnel()
@@ -12,43 +9,6 @@ Friend Module Tvyalner
         Exec("INSERT INTO Cucmunqner (WaterMeterID, Cucmunq, Amsativ) VALUES (1, 15, '2020-02-10'), (1, 18, '2020-03-10'), (2, 25, '2020-03-10'), (3, 7, '2020-03-10')")
         Exec("INSERT INTO Debts (WaterUserID, WaterExpense, money, Amsativ) VALUES (1, 5, 500, '2020-02-10'), (1, 8, 800, '2020-03-10'), (2, 7, 700, '2020-03-10')")
         Exec("INSERT INTO Payments (WaterUserID, money, Amsativ) VALUES (1, 500, '2020-02-20'), (2, 1000, '2020-03-15'), (1, 300, '2020-03-20')")
-    End Sub
-
-    Public Function Dzever() As Global.Water_Expense.My.MyProject.MyForms
-        Return Global.Water_Expense.My.MyProject.Forms
-    End Function
-
-    Public Function Glxavor() As FormMain
-        Dzever.FormMain.Show()
-        Return Dzever.FormMain
-    End Function
-
-    ' The form's list grid DataGridView2 (a private field), wherever it sits.
-    Public Function Cank(ByVal F As Form) As DataGridView
-        Return DirectCast(F.Controls.Find("DataGridView2", True)(0), DataGridView)
-    End Function
-
-    ' The grid's rows, each the given columns as shown joined with "|".
-    Public Function Toxer(ByVal G As DataGridView, ByVal ParamArray pSyuner() As String) As String()
-        Return G.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", pSyuner.Select(Function(s) r.Cells(s).FormattedValue))).ToArray()
-    End Function
-
-    ' The lines the Excel stand-in wrote while pAction ran.
-    Public Function Excel(ByVal pAction As Action) As String()
-        Dim OldOut = Console.Out
-        Dim pGrac As New StringWriter
-        Console.SetOut(pGrac)
-        Try
-            pAction()
-        Finally
-            Console.SetOut(OldOut)
-        End Try
-        Return pGrac.ToString.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
-    End Function
-
-    ' Calls a form's private event handler as the control's event would.
-    Public Sub Handler(ByVal F As Form, ByVal pAnun As String, ByVal ParamArray pArgs() As Object)
-        F.GetType().GetMethod(pAnun, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, pArgs)
     End Sub
 End Module
 
@@ -62,9 +22,9 @@ Public Class ReportsTests
         Dim M = Glxavor()
         M.mnuVcharum.PerformClick()
         Try
-            Assert.Contains("2020թ-ի մարտ", Dzever.ReportsOpshi.Text)
+            Assert.Contains("2020թ-ի մարտ", Formner.ReportsOpshi.Text)
             Assert.Equal({"1|Պետրոսյան Արամ|Աբովյան 5|18; 25|5|500|300|500", "2|Սարգսյան Վահե|Թումանյան 3|7|||1000|-300"},
-                         Toxer(Cank(Dzever.ReportsOpshi), "WaterUsersID", "jrogt", "Hasce", "cucmunq", "WaterExpense", "money", "vchar", "partq"))
+                         Toxer(Cank(Formner.ReportsOpshi), "WaterUsersID", "jrogt", "Hasce", "cucmunq", "WaterExpense", "money", "vchar", "partq"))
         Finally
             M.Close()
         End Try
@@ -77,14 +37,14 @@ Public Class ReportsTests
         Dim M = Glxavor()
         Try
             M.mnuCaxser.PerformClick()
-            Dim C = Dzever.ReportCaxser
+            Dim C = Formner.ReportCaxser
             Assert.Equal({"1|8|800", "2|7|700"}, Toxer(Cank(C), "WaterUsersID", "WaterExpense", "money"))
             C.DateTimePicker2.Value = New Date(2020, 2, 1) : C.DateTimePicker3.Value = New Date(2020, 2, 29)
             C.Button1.PerformClick()
             Assert.Equal({"1|5|500"}, Toxer(Cank(C), "WaterUsersID", "WaterExpense", "money"))
 
             M.mnuVcharumner.PerformClick()
-            Dim V = Dzever.ReportVcharumner
+            Dim V = Formner.ReportVcharumner
             Assert.Equal({"2|1000", "1|300"}, Toxer(Cank(V), "WaterUsersID", "money"))
             V.DateTimePicker2.Value = New Date(2020, 2, 1) : V.DateTimePicker3.Value = New Date(2020, 2, 29)
             V.Button1.PerformClick()
@@ -101,7 +61,7 @@ Public Class ReportsTests
         Lcnel()
         Dim M = Glxavor()
         M.mnuPartq.PerformClick()
-        Dim P = Dzever.ReportsPartker
+        Dim P = Formner.ReportsPartker
         Dim Filtr = Function(pPayman As String) As String()
             P.Button3.PerformClick()
             Dim F = M.MdiChildren.OfType(Of CaxsPartqFind).Last()

@@ -2,7 +2,7 @@
 Public Class SubscribersListTests
     Private Function Cucak() As Jrogtagorcox
         Glxavor().ToolStripButton1.PerformClick()
-        Return Dzever.Jrogtagorcox
+        Return Formner.Jrogtagorcox
     End Function
 
     ' Active subscribers only; a click on row 0's +/- shows its two meters; each context menu item
@@ -23,16 +23,16 @@ Public Class SubscribersListTests
                 Menu(G, L.ContextMenuStrip1, 0, pKet)
                 Return Toxer(Cank(F), "WaterUsersID")
             End Function
-            Assert.Equal({"1", "1", "1"}, Bacel(L.mnuJrCucmunq, Dzever.Cucmunqner))
-            Assert.Equal({"1", "1"}, Bacel(L.mnuJrCaxsPartq, Dzever.CaxsPartq))
-            Assert.Equal({"1", "1"}, Bacel(L.mnuVcharumner, Dzever.Vcharumner))
-            Assert.Equal({"1"}, Bacel(L.mnuJrPartqGer, Dzever.ReportsPartker))
+            Assert.Equal({"1", "1", "1"}, Bacel(L.mnuJrCucmunq, Formner.Cucmunqner))
+            Assert.Equal({"1", "1"}, Bacel(L.mnuJrCaxsPartq, Formner.CaxsPartq))
+            Assert.Equal({"1", "1"}, Bacel(L.mnuVcharumner, Formner.Vcharumner))
+            Assert.Equal({"1"}, Bacel(L.mnuJrPartqGer, Formner.ReportsPartker))
 
             Dim pToxer = Excel(Sub() L.ToolStripButton3.PerformClick())
             Assert.Equal(3, pToxer.Length)
             Assert.StartsWith(String.Join(vbTab, {" 2", " Սարգսյան", " Վահե", " ", " Թումանյան", " 3"}), pToxer(2))
         Finally
-            Dzever.FormMain.Close()
+            Formner.FormMain.Close()
         End Try
     End Sub
 
@@ -49,7 +49,7 @@ Public Class SubscribersListTests
             Assert.Equal({"1", "2"}, Toxer(G, "ID"))
             Assert.Equal("True", Arjeq("SELECT Օperate AS n FROM WaterUsers WHERE ID = 4"))
         Finally
-            Dzever.FormMain.Close()
+            Formner.FormMain.Close()
         End Try
     End Sub
 End Class

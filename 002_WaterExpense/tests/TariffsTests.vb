@@ -20,7 +20,7 @@ Public Class TariffsTests
         Exec("INSERT INTO Tariff (Gumar, Amsativ) VALUES (100, '2020-01-01'), (150, '2021-01-01'), (200, '" & Format(pApaga, "yyyy-MM-dd") & "')")
         Dim M = Glxavor()
         M.mnuSakagin.PerformClick()
-        Dim S = Dzever.Sakagner
+        Dim S = Formner.Sakagner
         Dim G = Cank(S)
         Dim Avelacnel = Sub(pGumar As String) Modal(Of SakagnerAddEdit)(Sub() S.ToolStripButton4.PerformClick(),
             Sub(D)
@@ -49,7 +49,7 @@ Public Class TariffsTests
             Assert.Empty(WithMessages(Sub() Menu(G, S.ContextMenuStrip1, 1, S.DelToolStripMenuItem)))
             Assert.Equal({"100", "150", "200"}, Toxer(G, "Gumar"))
         Finally
-            Dzever.SakagnerAddEdit.Dispose()
+            Formner.SakagnerAddEdit.Dispose()
             M.Close()
         End Try
     End Sub

@@ -2,42 +2,19 @@ Public Class UsersTests
     ' The subscriber list opened from FormMain's toolbar (the default instances, as the program
     ' shows them); closing FormMain closes it.
     Private Function Cucak() As Jrogtagorcox
-        Global.Water_Expense.My.MyProject.Forms.FormMain.Show()
-        Global.Water_Expense.My.MyProject.Forms.FormMain.ToolStripButton1.PerformClick()
-        Return Global.Water_Expense.My.MyProject.Forms.Jrogtagorcox
-    End Function
-
-    ' The list's rows: last names in the grid's order.
-    Private Function Azganunner(ByVal L As Jrogtagorcox) As String()
-        Dim G = DirectCast(L.GroupBox1.Controls("DataGridView2"), DataGridView)
-        Return G.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("LastName").Value.ToString).ToArray()
-    End Function
-
-    Private Function Arjeq(ByVal pSQL As String) As String
-        Return New ClassDataUtil().VeradarcruArgeqn(pSQL, "n")
+        Formner.FormMain.Show()
+        Formner.FormMain.ToolStripButton1.PerformClick()
+        Return Formner.Jrogtagorcox
     End Function
 
     ' Runs pBacel, which shows UsersAddEdit with ShowDialog as the list does; a timer then fills the
-    ' dialog with pLracru, clicks Button1 (save) and, if the dialog stayed open, Button2 (close).
+    ' dialog with pLracru, clicks Button1 (save) and closes the dialog if it stayed open.
     ' Returns the messages shown.
     Private Function Dialog(ByVal pBacel As Action, ByVal pLracru As Action(Of UsersAddEdit)) As List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim D = Application.OpenForms.OfType(Of UsersAddEdit).FirstOrDefault(Function(f) f.Visible)
-                               If D Is Nothing Then Return
-                               t.Stop()
-                               pLracru(D)
-                               D.Button1.PerformClick()
-                               If D.Visible Then D.Button2.PerformClick()
-                           End Sub
-        Try
-            Return WithMessages(Sub()
-                                    t.Start()
-                                    pBacel()
-                                End Sub)
-        Finally
-            t.Dispose()
-        End Try
+        Return WithMessages(Sub() Modal(Of UsersAddEdit)(pBacel, Sub(D)
+                                                                     pLracru(D)
+                                                                     D.Button1.PerformClick()
+                                                                 End Sub))
     End Function
 
     <Fact>
@@ -51,18 +28,18 @@ Public Class UsersTests
                              D.DataGridView1.Rows.Add("", "A-1", "10")
                              D.DataGridView1.Rows.Add("", "A-2", "20.5")
                          End Sub)
-        Dim D2 = Global.Water_Expense.My.MyProject.Forms.UsersAddEdit
+        Dim D2 = Formner.UsersAddEdit
         Try
             Assert.Empty(sms)
             Assert.Equal("1", Arjeq("SELECT count(*) AS n FROM WaterUsers WHERE LastName = 'Պետրոսյան' AND Address = 'Աբովյան' AND Apartment = '5' AND Օperate = False"))
             Assert.Equal("A-1 10; A-2 20.5", Arjeq("SELECT group_concat(Code || ' ' || printf('%g', Pointer), '; ') AS n FROM WaterMeter WHERE Օperate = False AND WaterUserID = (SELECT ID FROM WaterUsers)"))
-            Assert.Equal({"Պետրոսյան"}, Azganunner(L))
+            Assert.Equal({"Պետրոսյան"}, Toxer(Cank(L), "LastName"))
             ' Add mode stays open, cleared for the next entry.
             Assert.Equal("", D2.txtAzganun.Text)
             Assert.Equal(1, D2.DataGridView1.Rows.Count)
         Finally
             D2.Dispose()
-            Global.Water_Expense.My.MyProject.Forms.FormMain.Close()
+            Formner.FormMain.Close()
         End Try
     End Sub
 
@@ -77,7 +54,7 @@ Public Class UsersTests
         Exec("INSERT INTO WaterMeter (WaterUserID, Code, Pointer, Օperate) VALUES (1, 'OLD', 0, True)")
         Dim L = Cucak()
         Dim Bacvac As String = ""
-        Dim D2 As UsersAddEdit = Global.Water_Expense.My.MyProject.Forms.UsersAddEdit
+        Dim D2 As UsersAddEdit = Formner.UsersAddEdit
         Dim sms = Dialog(Sub()
                              D2.pXmbagrum = 1 : D2.Button1.Text = "Խմբագրել" : D2.pZapros = "" : D2.pCopy = False
                              D2.ShowDialog()
@@ -97,7 +74,7 @@ Public Class UsersTests
             Assert.Equal("A-1 1; B-2 0; OLD 1; C-3 0", Arjeq("SELECT group_concat(Code || ' ' || Օperate, '; ') AS n FROM WaterMeter WHERE WaterUserID = 1"))
         Finally
             D2.Dispose()
-            Global.Water_Expense.My.MyProject.Forms.FormMain.Close()
+            Formner.FormMain.Close()
         End Try
     End Sub
 
@@ -119,8 +96,8 @@ Public Class UsersTests
             Assert.Equal({"Լրացրու ազգանունը:", "Լրացրու ջրաչափի կոդը և սկզբնական ցուցիչը:"}, sms)
             Assert.Equal("0", Arjeq("SELECT count(*) AS n FROM WaterUsers"))
         Finally
-            Global.Water_Expense.My.MyProject.Forms.UsersAddEdit.Dispose()
-            Global.Water_Expense.My.MyProject.Forms.FormMain.Close()
+            Formner.UsersAddEdit.Dispose()
+            Formner.FormMain.Close()
         End Try
     End Sub
 
@@ -135,18 +112,18 @@ Public Class UsersTests
         Dim L = Cucak()
         Dim Filtr = Function(pLracru As Action(Of FindUser)) As String()
                         L.ToolStripButton1.PerformClick()
-                        Dim F = Global.Water_Expense.My.MyProject.Forms.FormMain.MdiChildren.OfType(Of FindUser).Last()
+                        Dim F = Formner.FormMain.MdiChildren.OfType(Of FindUser).Last()
                         pLracru(F)
                         F.ButtonFilter.PerformClick()
                         Assert.False(F.Visible)
-                        Return Azganunner(L)
+                        Return Toxer(Cank(L), "LastName")
                     End Function
         Try
             Assert.Equal({"Պետրոսյան", "Պետրովա"}, Filtr(Sub(F) F.txtAzganun.Text = "Պետրո"))
             Assert.Equal({"Սարգսյան"}, Filtr(Sub(F) F.txtID.Text = "3"))
             Assert.Equal({"Պետրոսյան"}, Filtr(Sub(F) F.DateTimePicker1.Value = New Date(2020, 1, 15)))
         Finally
-            Global.Water_Expense.My.MyProject.Forms.FormMain.Close()
+            Formner.FormMain.Close()
         End Try
     End Sub
 End Class

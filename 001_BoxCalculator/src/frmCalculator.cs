@@ -73,6 +73,23 @@ namespace BoxCalculator
             Focus();
         }
 
+        protected override void SetVisibleCore(bool value)
+        {
+            // Mono's ShowDialog disables every other open form, hidden ones too, and gives each
+            // dialog a new window on top: from a dialog's second opening on, the calculator would
+            // come up disabled and behind it.
+            if (value) Enabled = true;
+            base.SetVisibleCore(value);
+            if (value) BringToFront();
+        }
+
+        protected override void OnEnabledChanged(EventArgs e)
+        {
+            // A dialog that opens disables the calculator: it closes, as a drop-down does.
+            if (!Enabled) Hide();
+            base.OnEnabledChanged(e);
+        }
+
         private void Key(char key)
         {
             if ("0123456789\b".IndexOf(key) >= 0 || key.ToString() == CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)

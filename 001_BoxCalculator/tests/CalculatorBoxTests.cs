@@ -109,5 +109,36 @@ namespace BoxCalculator.Tests
 
             Assert.Equal("5", box.Text);
         }
+
+        [Fact]
+        public void CalculatorTakesTheKeysEveryTimeADialogWithTheBoxOpens()
+        {
+            // Mono's ShowDialog disables every other form that has a window, hidden ones too.
+            Form dialog = new Form();
+            CalculatorBox dialogBox = new CalculatorBox();
+            dialog.Controls.Add(dialogBox);
+            List<bool> focused = new List<bool>();
+            Timer timer = new Timer();
+            timer.Interval = 100;
+            timer.Tick += delegate
+            {
+                timer.Stop();
+                dialogBox.Text = "12";
+                Type(dialogBox.Controls.OfType<TextBox>().Single(), "+");
+                focused.Add(Calculator.ContainsFocus);
+                Type(Calculator, "3=");
+                dialog.Close();
+            };
+            for (int i = 0; i < 2; i++)
+            {
+                timer.Start();
+                dialog.ShowDialog();
+                Assert.Equal("15", dialogBox.Text);
+            }
+            timer.Dispose();
+            dialog.Dispose();
+
+            Assert.Equal(new[] { true, true }, focused);
+        }
     }
 }

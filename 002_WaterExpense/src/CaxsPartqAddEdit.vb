@@ -69,7 +69,7 @@ Public Class CaxsPartqAddEdit
 
         ' Only one of volume or amount is required; Val turns an empty or non-numeric box into 0,
         ' so the other is saved as 0.
-        If (Not IsNumeric(txtQanak.Text)) And (Not IsNumeric(txtGumar.Text)) Then
+        If Val(txtQanak.Text) = 0 And Val(txtGumar.Text) = 0 Then
             Dim VardaFORM As New FormHaxordagrutyun
             VardaFORM.Lab_SMS.Text = "Լրացրու ջրի ծախսը կամ ծախսված ջրի գումարը:"
             VardaFORM.ShowDialog()

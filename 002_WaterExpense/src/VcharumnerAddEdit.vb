@@ -155,7 +155,7 @@ Public Class VcharumnerAddEdit
             vValueMsg01.ShowDialog()
             Exit Sub
         End If
-        If txtGumar.Text <= 0 Then
+        If Val(txtGumar.Text) <= 0 Then
             Dim vValueMsg01 As Water_Expense.FormHaxordagrutyun
             vValueMsg01 = New Water_Expense.FormHaxordagrutyun
             vValueMsg01.Lab_SMS.Text = "Լրացրու վճարում դաշտը:"

@@ -47,4 +47,31 @@ Public Class ChargesTests
             Formner.FormMain.Close()
         End Try
     End Sub
+
+    ' The calculator boxes hold "0" when nothing is typed: a charge with neither volume nor amount
+    ' is refused, one with the amount alone is saved.
+    <Fact>
+    Public Sub Add_NeedsVolumeOrAmount()
+        NewDatabase()
+        Exec("INSERT INTO WaterUsers (FirstName, LastName) VALUES ('Արամ', 'Պետրոսյան')")
+        Formner.FormMain.Show()
+        Formner.FormMain.ToolStripMenuItem2.PerformClick()
+        Dim L = Formner.CaxsPartq, Chgrvac As String = ""
+        Try
+            Dim sms = WithMessages(Sub() Modal(Of CaxsPartqAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
+                Sub(D)
+                    D.txtHamar.Text = "1"
+                    D.Button1.PerformClick()
+                    Chgrvac = Partqer()
+                    D.txtGumar.Text = "1800"
+                    D.Button1.PerformClick()
+                End Sub))
+            Assert.Equal({"Լրացրու ջրի ծախսը կամ ծախսված ջրի գումարը:"}, sms)
+            Assert.Equal("", Chgrvac)
+            Assert.Equal("1 0 1800", Partqer())
+        Finally
+            Formner.CaxsPartqAddEdit.Dispose()
+            Formner.FormMain.Close()
+        End Try
+    End Sub
 End Class

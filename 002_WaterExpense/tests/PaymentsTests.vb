@@ -55,4 +55,27 @@ Public Class PaymentsTests
             Formner.FormMain.Close()
         End Try
     End Sub
+
+    ' A division by zero leaves "Error" in the payment box: the payment is refused, not saved.
+    <Fact>
+    Public Sub Add_RefusesErrorAmount()
+        NewDatabase()
+        Exec("INSERT INTO WaterUsers (FirstName, LastName) VALUES ('Արամ', 'Պետրոսյան')")
+        Formner.FormMain.Show()
+        Formner.FormMain.ToolStripButton4.PerformClick()
+        Dim L = Formner.Vcharumner
+        Try
+            Dim sms = WithMessages(Sub() Modal(Of VcharumnerAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
+                Sub(D)
+                    D.txtHamar.Text = "1" : D.CuycTurBazayic(1)
+                    D.txtGumar.Text = "Error"
+                    D.Button1.PerformClick()
+                End Sub))
+            Assert.Equal({"Լրացրու վճարում դաշտը:"}, sms)
+            Assert.Equal("", Vcharumner())
+        Finally
+            Formner.VcharumnerAddEdit.Dispose()
+            Formner.FormMain.Close()
+        End Try
+    End Sub
 End Class

@@ -18,6 +18,8 @@ Public Class TextBoxDate
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         Dim x As String
         Dim y As String
+        ' A rewrite of the text puts the caret back at the start; the next key goes after the text.
+        TextBox1.SelectionStart = TextBox1.Text.Length
 
         If TextBox1.Text.Length = 6 Then
             x = ControlChars.Lf

@@ -32,4 +32,19 @@ Public Class ExcelTests
         pDate.DateText = "12"
         Assert.Equal("12", pDate.DateText)
     End Sub
+
+    ' Typed a key at a time, each inserted at the caret; the stray letter is dropped.
+    <Fact>
+    Public Sub TextBoxDate_TypedDigitsKeepTheirOrder()
+        Dim F As New Form, pDate As New TextBoxDate
+        F.Controls.Add(pDate)
+        F.Show()
+        pDate.TextBox1.SelectAll()
+        For Each c As Char In "12x2024"
+            pDate.TextBox1.SelectedText = c
+        Next
+        Assert.Equal("12 2024", pDate.TextBox1.Text)
+        Assert.Equal("122024", pDate.DateText)
+        F.Dispose()
+    End Sub
 End Class

@@ -414,6 +414,11 @@ namespace BoxCalculator
             {
                 components.Dispose();
             }
+            // The pop-up calculator belongs to this box alone.
+            if (disposing)
+            {
+                calculatorForm.Dispose();
+            }
             base.Dispose(disposing);
         }
 

@@ -10,7 +10,8 @@
 '   #M/d/yyyy# literals, "+" beside a string, @@Identity; MONTH() and YEAR() are SQL functions,
 '   and LIKE ignores case for every letter (SQLite's only for Latin ones), as Jet's does.
 ' - Dates are kept as text 'yyyy-MM-dd' (with " HH:mm:ss" only when there is a time), the way the
-'   files write them in SQL, so that "=" on a date matches; DATETIME columns read back as Date.
+'   files write them in SQL, so that "=" on a date matches; DATETIME columns, and MAX or MIN of
+'   them, read back as Date.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -190,9 +191,13 @@ Namespace Global.System.Data.OleDb
             Return Tox < Toxer.Rows.Count
         End Function
 
+        ' A date that SQLite gives back as its stored text (MAX or MIN of a date column) reads as a
+        ' Date, as Jet gives it.
         Default Public ReadOnly Property Item(ByVal pName As String) As Object
             Get
-                Return Toxer.Rows(Tox)(pName)
+                Dim pArjeq As Object = Toxer.Rows(Tox)(pName)
+                If TypeOf pArjeq Is String AndAlso Regex.IsMatch(CStr(pArjeq), "^\d{4}-\d{2}-\d{2}( \d{2}:\d{2}:\d{2})?$") Then Return Date.Parse(CStr(pArjeq), CultureInfo.InvariantCulture)
+                Return pArjeq
             End Get
         End Property
 

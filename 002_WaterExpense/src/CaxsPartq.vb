@@ -131,7 +131,11 @@ Public Class CaxsPartq
         ' The invariant locale keeps the table's sorting and comparison independent of the
         ' workstation culture.
         dt.Locale = System.Globalization.CultureInfo.InvariantCulture
-        da.Fill(dt)
+        Try
+            da.Fill(dt)
+        Finally
+            connection.Close()
+        End Try
 
         ' Return the table.
         Return dt
@@ -401,6 +405,8 @@ Public Class CaxsPartq
         Dim GorcBacGC As ComboBox = Button_Arjeq.Parent.Controls.Item(4)
         Dim RadOutOr As RadioButton = Button_Arjeq.Parent.Controls.Item(9).Controls.Item(1)
         Dim GorcDt As DateTimePicker = Button_Arjeq.Parent.Controls.Item(5)
+        ' A condition needs both a field and an operator; without either nothing is added.
+        If SQL_Arjeq.SelectedItem Is Nothing Or BacGC_Arjeq.SelectedItem Is Nothing Then Exit Sub
         ' krxank_lab is the text shown in the list; SQL_lab is the matching SQL fragment.
         krxank_lab = SQL_Arjeq.SelectedItem.ToString & " " & BacGC_Arjeq.SelectedItem.ToString
         Norm_BacGC = SQL_Arjeq.SelectedItem
@@ -410,7 +416,7 @@ Public Class CaxsPartq
                 SQL_lab = SQL_lab & " " & BacGC_Arjeq.SelectedItem.ToString
                 ' Jet expects date literals between # with the month first; for example, 5 March
                 ' becomes #03/05/...#.
-                SQL_lab = SQL_lab & " #" & Format(GorcDt.Value, "MM/dd/yyyy") & "#"
+                SQL_lab = SQL_lab & " #" & Format(GorcDt.Value, "MM\/dd\/yyyy") & "#"
                 krxank_lab = krxank_lab & " " & GorcDt.Value
             Case "LastName"
                 SQL_lab = SQL_lab & " " & BacGC_Arjeq.SelectedItem.ToString
@@ -454,13 +460,14 @@ Public Class CaxsPartq
             Case "WaterExpense"
                 SQL_lab = SQL_lab & " " & BacGC_Arjeq.SelectedItem.ToString
                 ' Numeric fields are inserted without quotes, so non-numeric text is refused here.
+                ' The number is read in the culture IsNumeric checked it in and written with a dot.
                 If IsNumeric(GorcBacGC.Text) = False Then
                     Dim ms4 As New FormHaxordagrutyun
                     ms4.Lab_SMS.Text = "Ներմուծեք թիվ"
                     ms4.ShowDialog()
                     Exit Sub
                 Else
-                    SQL_lab = SQL_lab & " " & Trim(GorcBacGC.Text) & ""
+                    SQL_lab = SQL_lab & " " & CDbl(GorcBacGC.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     krxank_lab = krxank_lab & " " & Trim(GorcBacGC.Text)
                 End If
             Case "money"
@@ -471,7 +478,7 @@ Public Class CaxsPartq
                     ms5.ShowDialog()
                     Exit Sub
                 Else
-                    SQL_lab = SQL_lab & " " & Trim(GorcBacGC.Text) & ""
+                    SQL_lab = SQL_lab & " " & CDbl(GorcBacGC.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     krxank_lab = krxank_lab & " " & Trim(GorcBacGC.Text)
                 End If
         End Select

@@ -20,7 +20,7 @@ Public Class CaxsPartqAddEdit
 
         DateTimePicker1.Format = DateTimePickerFormat.Custom
         DateTimePicker1.CustomFormat = "dd/MM/yyyy"
-        DateTimePicker1.Value = Format(Date.Now, "dd/MM/yyyy")
+        DateTimePicker1.Value = Date.Today
         ' An ID above 0 loads that record for editing; 0 leaves the boxes empty for a new entry.
         If pXmbagrum > 0 Then
             CuycTurBazayic(pXmbagrum)
@@ -67,9 +67,10 @@ Public Class CaxsPartqAddEdit
             Exit Sub
         End If
 
-        ' Only one of volume or amount is required; Val turns an empty or non-numeric box into 0,
-        ' so the other is saved as 0.
-        If Val(txtQanak.Text) = 0 And Val(txtGumar.Text) = 0 Then
+        ' Only one of volume or amount is required; Value reads a box without a number (such as
+        ' "Error") as 0, so the other is saved as 0. It reads the number as the box's culture
+        ' writes it: "1,800" is 1800.
+        If txtQanak.Value = 0 And txtGumar.Value = 0 Then
             Dim VardaFORM As New FormHaxordagrutyun
             VardaFORM.Lab_SMS.Text = "Լրացրու ջրի ծախսը կամ ծախսված ջրի գումարը:"
             VardaFORM.ShowDialog()
@@ -101,11 +102,11 @@ Public Class CaxsPartqAddEdit
         myCommand.Parameters.Add(parameter0)
 
         Dim parameter01 As New OleDbParameter("@WaterExpense", OleDbType.Double)
-        parameter01.Value = Val(txtQanak.Text.ToString)
+        parameter01.Value = txtQanak.Value
         myCommand.Parameters.Add(parameter01)
 
         Dim parameter1 As New OleDbParameter("@money", OleDbType.Double)
-        parameter1.Value = Val(txtGumar.Text.ToString)
+        parameter1.Value = txtGumar.Value
         myCommand.Parameters.Add(parameter1)
 
         Dim parameterTIVY As New OleDbParameter("@Amsativ", OleDbType.Date)

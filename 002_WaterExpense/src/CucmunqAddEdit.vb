@@ -36,7 +36,7 @@ Public Class CucmunqAddEdit
         Button2.Anchor = AnchorStyles.Top Or AnchorStyles.Left
         ' Setting the date raises ValueChanged and reloads for the current number; the field is
         ' cleared and the form collapsed after it.
-        DateTimePicker1.Value = Format(Date.Now, "dd/MM/yyyy")
+        DateTimePicker1.Value = Date.Today
         txtHamar.Text = ""
         CheckBox1.Checked = True
         Zroyakan()
@@ -224,7 +224,7 @@ Public Class CucmunqAddEdit
     ''' skipped.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim pI As Byte
+        Dim pI As Integer
         pI = UBound(pmyContol)
         Dim [myClass] As New ClassDataUtil
         Dim Result As Integer = 0
@@ -236,14 +236,15 @@ Public Class CucmunqAddEdit
 
         For i As Integer = 0 To pI
             If IsNumeric(pmyContol(i).pArgeq.Text) Then
-                ' Formatted with the invariant culture so the SQL gets a dot as decimal separator
-                ' whatever the desktop culture is.
-                Dim Argeq As String = Val(pmyContol(i).pArgeq.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                ' Read in the culture that IsNumeric checked it in ("1,300" is 1300), and formatted
+                ' with the invariant culture so the SQL gets a dot as decimal separator whatever the
+                ' desktop culture is; the charges below are written the same way.
+                Dim Argeq As String = CDbl(pmyContol(i).pArgeq.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 ' AmsvaCucmunq returns 0 when the month has no reading, so 0 selects insert and
                 ' anything else selects update.
                 If pmyContol(i).pNerka = 0 Then 'Take in 
                     If pmyContol(i).pHajord = 0 Then 'Hajord չկա
-                        If Val(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
+                        If CDbl(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
                             Dim MyForm As New FormHaxordagrutyun
                             MyForm.Lab_SMS.Text = "Ջրաչափի ցուցմունքը չի կարող փոքր լինել նախորդ ցուցմունքից:"
                             MyForm.ShowDialog()
@@ -253,17 +254,17 @@ Public Class CucmunqAddEdit
                                     pmyContol(i).pID.ToString + ", " & Argeq & ", '" & Format((Me.DateTimePicker1.Value), "yyyy-MM-dd") & "', 0)"
                             Result = [myClass].AddEditDell_Item(strConsultat)
                             If Result > 0 Then
-                                Tmes_Taref_Tarber += Val(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
+                                Tmes_Taref_Tarber += CDbl(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
                             End If
                         End If
                     Else 'Hajord կա 
-                        If Val(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
+                        If CDbl(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
                             Dim MyForm As New FormHaxordagrutyun
                             MyForm.Lab_SMS.Text = "Ջրաչափի ցուցմունքը չի կարող փոքր լինել նախորդ ցուցմունքից:"
                             MyForm.ShowDialog()
                             Exit Sub
                         End If
-                        If Val(pmyContol(i).pArgeq.Text) > pmyContol(i).pHajord Then
+                        If CDbl(pmyContol(i).pArgeq.Text) > pmyContol(i).pHajord Then
                             Dim MyForm As New FormHaxordagrutyun
                             MyForm.Lab_SMS.Text = "Ջրաչափի ցուցմունքը չի կարող մեծ լինել հաջորդ ցուցմունքից:"
                             MyForm.ShowDialog()
@@ -273,18 +274,18 @@ Public Class CucmunqAddEdit
                                     pmyContol(i).pID.ToString + ", " & Argeq & ", '" & Format((Me.DateTimePicker1.Value), "yyyy-MM-dd") & "', 0)"
                             Result = [myClass].AddEditDell_Item(strConsultat)
                             If Result > 0 Then
-                                Tmes_Taref_Tarber += Val(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
+                                Tmes_Taref_Tarber += CDbl(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
                                 ' The later reading's month loses what this one gains. With
                                 ' previous 100, new 112 and next 130, this month counts 12 and the
                                 ' later month is reset to 18.
-                                Tmes_Hajorde_Tarber += pmyContol(i).pHajord - Val(pmyContol(i).pArgeq.Text)
+                                Tmes_Hajorde_Tarber += pmyContol(i).pHajord - CDbl(pmyContol(i).pArgeq.Text)
                                 HajordeOrvaCarvacy = True
                             End If
                         End If
                     End If
                 Else 'Update
                     If pmyContol(i).pHajord = 0 Then 'Hajord չկա
-                        If Val(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
+                        If CDbl(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
                             Dim MyForm As New FormHaxordagrutyun
                             MyForm.Lab_SMS.Text = "Ջրաչափի ցուցմունքը չի կարող փոքր լինել նախորդ ցուցմունքից:"
                             MyForm.ShowDialog()
@@ -295,17 +296,17 @@ Public Class CucmunqAddEdit
                                 "' WHERE WaterMeterID =" & pmyContol(i).pID & " And MONTH(Amsativ) = " & Month(DateTimePicker1.Text) & " AND YEAR(Amsativ) = " & Year(DateTimePicker1.Text) & "; "
                             Result = [myClass].AddEditDell_Item(strConsultat)
                             If Result > 0 Then
-                                Tmes_Taref_Tarber += Val(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
+                                Tmes_Taref_Tarber += CDbl(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
                             End If
                         End If
                     Else 'Hajord կա 
-                        If Val(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
+                        If CDbl(pmyContol(i).pArgeq.Text) < pmyContol(i).pNaxqin Then
                             Dim MyForm As New FormHaxordagrutyun
                             MyForm.Lab_SMS.Text = "Ջրաչափի ցուցմունքը չի կարող փոքր լինել նախորդ ցուցմունքից:"
                             MyForm.ShowDialog()
                             Exit Sub
                         End If
-                        If Val(pmyContol(i).pArgeq.Text) > pmyContol(i).pHajord Then
+                        If CDbl(pmyContol(i).pArgeq.Text) > pmyContol(i).pHajord Then
                             Dim MyForm As New FormHaxordagrutyun
                             MyForm.Lab_SMS.Text = "Ջրաչափի ցուցմունքը չի կարող մեծ լինել հաջորդ ցուցմունքից:"
                             MyForm.ShowDialog()
@@ -315,8 +316,8 @@ Public Class CucmunqAddEdit
                                 "' WHERE WaterMeterID =" & pmyContol(i).pID & " And MONTH(Amsativ) = " & Month(DateTimePicker1.Text) & " AND YEAR(Amsativ) = " & Year(DateTimePicker1.Text) & "; "
                             Result = [myClass].AddEditDell_Item(strConsultat)
                             If Result > 0 Then
-                                Tmes_Taref_Tarber += Val(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
-                                Tmes_Hajorde_Tarber += pmyContol(i).pHajord - Val(pmyContol(i).pArgeq.Text)
+                                Tmes_Taref_Tarber += CDbl(pmyContol(i).pArgeq.Text) - pmyContol(i).pNaxqin
+                                Tmes_Hajorde_Tarber += pmyContol(i).pHajord - CDbl(pmyContol(i).pArgeq.Text)
                                 HajordeOrvaCarvacy = True
                             End If
                         End If
@@ -341,7 +342,7 @@ Public Class CucmunqAddEdit
             Chap = Tmes_Taref_Tarber * Tarox_Tmes
 
             [myClass].AddEditDell_Item("INSERT INTO [Debts] ([WaterUserID], [WaterExpense], [money], [Amsativ]) VALUES (" & _
-                    CLng(Val(txtHamar.Text)) & ", " & Tmes_Taref_Tarber & ", " & Chap & ", '" & Format((Me.DateTimePicker1.Value), "yyyy-MM-dd") & "')")
+                    CLng(Val(txtHamar.Text)) & ", " & Tmes_Taref_Tarber.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Chap.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & Format((Me.DateTimePicker1.Value), "yyyy-MM-dd") & "')")
             If HajordeOrvaCarvacy Then
                 ' The first Debts row from the HajordAmsva1 date onward is the month whose usage
                 ' shrank; its rate is looked up for that row's own date.
@@ -354,12 +355,12 @@ Public Class CucmunqAddEdit
                     DDate = verji
                     ' Access #...# date literals are read month first, so the found date is
                     ' rewritten as MM/dd/yyyy.
-                    verji = Format(DDate, "MM/dd/yyyy")
+                    verji = Format(DDate, "MM\/dd\/yyyy")
                 End If
                 Chap = Tmes_Hajorde_Tarber * Tarox_Tmes
 
-                [myClass].AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & Tmes_Hajorde_Tarber & ", [money] = " & _
-                                         Chap & " WHERE WaterUserID = " & CLng(Val(txtHamar.Text)) & " And (Amsativ = #" & verji & "#)")
+                [myClass].AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & Tmes_Hajorde_Tarber.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", [money] = " & _
+                                         Chap.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE WaterUserID = " & CLng(Val(txtHamar.Text)) & " And (Amsativ = #" & verji & "#)")
             End If
         End If
 

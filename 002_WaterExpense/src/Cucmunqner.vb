@@ -120,7 +120,11 @@ Public Class Cucmunqner
         '-------------------------------
         dt.Locale = System.Globalization.CultureInfo.InvariantCulture
         '-------------------------------
-        da.Fill(dt)
+        Try
+            da.Fill(dt)
+        Finally
+            connection.Close()
+        End Try
         Return dt
 
     End Function
@@ -226,16 +230,16 @@ Public Class Cucmunqner
         If Trim(DT_Sk.Text) <> "" Then
             If Trim(DT_Bn.Text) <> "" Then  'Jamashrjaneri tarberak
                 If pZapros = "" Then
-                    pZapros = " (Amsativ >= #" & Format(DT_Sk.Value, "MM/dd/yyyy") & "# And Amsativ <= #" & Format(DT_Bn.Value, "MM/dd/yyyy") & "#)"
+                    pZapros = " (Amsativ >= #" & Format(DT_Sk.Value, "MM\/dd\/yyyy") & "# And Amsativ <= #" & Format(DT_Bn.Value, "MM\/dd\/yyyy") & "#)"
                 Else
-                    pZapros = pZapros & " AND (Amsativ >= #" & Format(DT_Sk.Value, "MM/dd/yyyy") & "# And Amsativ <= #" & Format(DT_Bn.Value, "MM/dd/yyyy") & "#)"
+                    pZapros = pZapros & " AND (Amsativ >= #" & Format(DT_Sk.Value, "MM\/dd\/yyyy") & "# And Amsativ <= #" & Format(DT_Bn.Value, "MM\/dd\/yyyy") & "#)"
                 End If
 
             Else 'Mia amsativ
                 If pZapros = "" Then
-                    pZapros = " Amsativ = #" & Format(DT_Sk.Value, "MM/dd/yyyy") & "#"
+                    pZapros = " Amsativ = #" & Format(DT_Sk.Value, "MM\/dd\/yyyy") & "#"
                 Else
-                    pZapros = pZapros & " AND Amsativ = #" & Format(DT_Sk.Value, "MM/dd/yyyy") & "#"
+                    pZapros = pZapros & " AND Amsativ = #" & Format(DT_Sk.Value, "MM\/dd\/yyyy") & "#"
                 End If
             End If
         End If
@@ -284,13 +288,14 @@ Public Class Cucmunqner
         ' Jnselu vacharq
         If popAyoVoch = True Then
             Dim pJrach As Int64 = 0
+            Dim pJrachAmis As Date
             For i As Int64 = 0 To DataGridView2.RowCount - 1
                 If DataGridView2.Rows(i).Selected = True Then
                     Dim pAmsativ As Date = DataGridView2.Rows(i).Cells.Item(5).Value
                     Dim pWaterUsersID = DataGridView2.Rows(i).Cells.Item(0).Value
                     ' Removes the readings of every meter of the subscriber on that date, not only
                     ' the clicked row's reading, and whatever the meter's Օperate flag.
-                    Dim barev As String = "DELETE FROM [Cucmunqner]  WHERE Amsativ = #" & Format(pAmsativ, "MM/dd/yyyy") & "#" & _
+                    Dim barev As String = "DELETE FROM [Cucmunqner]  WHERE Amsativ = #" & Format(pAmsativ, "MM\/dd\/yyyy") & "#" & _
                         "  AND WaterMeterID IN (Select ID From WaterMeter Where WaterUserID = " & _
                         DataGridView2.Rows(i).Cells.Item(1).Value & "); "
                     Rez = MutqagriBazayum(barev)
@@ -299,9 +304,10 @@ Public Class Cucmunqner
                     If Rez > 0 Then
                         ' Rows come back ordered by Amsativ, then WaterUsers.ID. So one
                         ' subscriber's meters on one date sit together and trigger one
-                        ' recalculation.
-                        If pJrach <> Val(DataGridView2.Rows(i).Cells.Item(1).Value) Then
+                        ' recalculation; each other date of the subscriber triggers its own.
+                        If pJrach <> Val(DataGridView2.Rows(i).Cells.Item(1).Value) Or pJrachAmis <> pAmsativ Then
                             pJrach = Val(DataGridView2.Rows(i).Cells.Item(1).Value)
+                            pJrachAmis = pAmsativ
                             ' LracruArgeqnern must run first, because KatariPopoxutyun reads the
                             ' array it fills.
                             LracruArgeqnern(pJrach, pAmsativ)
@@ -312,9 +318,10 @@ Public Class Cucmunqner
                 End If 'DataGridView2.Rows(i).Selected = True
             Next i
             'pahum enk programman
-            If Rez = 0 Then
-                ' Rez holds the count from the last selected row processed. With no row selected
-                ' it stays 0 and this message shows.
+            If pJrach = 0 Then
+                ' pJrach is set by the first delete that removed readings, so it stays 0 only when
+                ' none did (no row selected, or every delete failed). A second meter row of the same
+                ' subscriber and date removes nothing, its readings went with the first.
                 Dim FrmHaxord As New FormHaxordagrutyun()
                 FrmHaxord.Lab_SMS.Text = "Տվյալների հեռացման ժամանակ տեղի է ունեցել սխալ"
                 FrmHaxord.ShowDialog()
@@ -405,7 +412,7 @@ Public Class Cucmunqner
     ''' it writes that consumption and its charge into the Debts row on the next reading date.
     ''' </summary>
     Private Sub KatariPopoxutyun(pJrachapID As Int64, pAmsativ As Date)
-        Dim pMax As Byte = UBound(pmyContol)
+        Dim pMax As Integer = UBound(pmyContol)
         Dim VorojichCount As New ClassDataUtil()
         Dim prez As String = ""
         Dim pHAWelacik As Double
@@ -429,7 +436,7 @@ Public Class Cucmunqner
 
         '-------------------------------------------------------------------
         '=====Jnjum enk vors unexel tvyalneri hashvarkman darcadaty=========
-        VorojichCount.AddEditDell_Item("DELETE FROM [Debts]  WHERE WaterUserID = " & pJrachapID & " AND Amsativ = #" & Format(pAmsativ, "MM/dd/yyyy") & "#;")
+        VorojichCount.AddEditDell_Item("DELETE FROM [Debts]  WHERE WaterUserID = " & pJrachapID & " AND Amsativ = #" & Format(pAmsativ, "MM\/dd\/yyyy") & "#;")
         '-------------------------------------------------------------------
 
         If pHashv > 0 Then
@@ -444,7 +451,7 @@ Public Class Cucmunqner
                 pHAWelacik = pHashv * pAmsovGin  'grumy tasnorden amis amov chenq poxi
 
                 ' This is an UPDATE only, so with no Debts row on that date nothing is written.
-                VorojichCount.AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & pHashv & ", [money] = " & pHAWelacik & " WHERE WaterUserID = " & pJrachapID & " And (Amsativ = #" & Format(pHAnc, "MM/dd/yyyy") & "#)")
+                VorojichCount.AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & pHashv.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", [money] = " & pHAWelacik.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE WaterUserID = " & pJrachapID & " And (Amsativ = #" & Format(pHAnc, "MM\/dd\/yyyy") & "#)")
             End If
         End If
     End Sub

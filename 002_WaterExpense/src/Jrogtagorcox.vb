@@ -165,7 +165,11 @@ Public Class Jrogtagorcox
         ' InvariantCulture makes sorting and string comparison of table values independent of the
         ' user's regional settings.
         sqlDataT.Locale = System.Globalization.CultureInfo.InvariantCulture
-        sqlDataA.Fill(sqlDataT)
+        Try
+            sqlDataA.Fill(sqlDataT)
+        Finally
+            connection.Close()
+        End Try
         Return sqlDataT
     End Function
     Public Sub TarmacruTvyalnern()
@@ -503,21 +507,21 @@ Public Class Jrogtagorcox
         If Trim(txt_dtb1.Text) <> "" Then
             If Trim(txt_dtb2.Text) <> "" Then
                 If pZapros = "" Then
-                    pZapros = " (RegistrationDate >= #" & Format(txt_dtb1.Value, "MM/dd/yyyy") & "# And " & _
+                    pZapros = " (RegistrationDate >= #" & Format(txt_dtb1.Value, "MM\/dd\/yyyy") & "# And " & _
                     "RegistrationDate <= #" & _
-                      Format(txt_dtb2.Value, "MM/dd/yyyy") & "#" & _
+                      Format(txt_dtb2.Value, "MM\/dd\/yyyy") & "#" & _
                         ")"
                 Else
-                    pZapros = pZapros & " AND (RegistrationDate >= #" & Format(txt_dtb1.Value, "MM/dd/yyyy") & "# And " & _
+                    pZapros = pZapros & " AND (RegistrationDate >= #" & Format(txt_dtb1.Value, "MM\/dd\/yyyy") & "# And " & _
                      "RegistrationDate <= #" & _
-                       Format(txt_dtb2.Value, "MM/dd/yyyy") & "#" & _
+                       Format(txt_dtb2.Value, "MM\/dd\/yyyy") & "#" & _
                          ")"
                 End If
             Else
                 If pZapros = "" Then
-                    pZapros = " RegistrationDate = #" & Format(txt_dtb1.Value, "MM/dd/yyyy") & "#"
+                    pZapros = " RegistrationDate = #" & Format(txt_dtb1.Value, "MM\/dd\/yyyy") & "#"
                 Else
-                    pZapros = pZapros & " AND RegistrationDate = #" & Format(txt_dtb1.Value, "MM/dd/yyyy") & "#"
+                    pZapros = pZapros & " AND RegistrationDate = #" & Format(txt_dtb1.Value, "MM\/dd\/yyyy") & "#"
                 End If
             End If
         End If

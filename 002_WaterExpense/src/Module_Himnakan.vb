@@ -244,7 +244,7 @@ Module Module_Himnakan
         Dim CDU As ClassDataUtil = New ClassDataUtil
 
         AmsovSakagin = Val(CDU.VeradarcruArgeqn("Select Gumar From Tariff Where Amsativ = (Select Max(Amsativ) as Amis From Tariff " _
-                       & "Where Amsativ <= #" & Format(pAmis, "MM/dd/yyyy") & "#)", "Gumar"))
+                       & "Where Amsativ <= #" & Format(pAmis, "MM\/dd\/yyyy") & "#)", "Gumar"))
     End Function
 
     'Ցուցակի լցվման ֆունկցիան 
@@ -471,9 +471,10 @@ Module Module_Himnakan
                 .Worksheets(1).Select()
 
                 '  Վերնախորագրի ստեղծումը
+                ' pMecaguyn was written in the user's culture (OldCI), so it is read back in it.
                 .Range("A1:F1").MergeCells = True
-                .Range("A1").Value = " Ջրի վարձերի և պարտքերի ցուցակը " & Year(CType(pMecaguyn, Date)) & "թ-ի " _
-                            & HayerenAmis(Month(CType(pMecaguyn, Date))) & " ամսվա համար"
+                .Range("A1").Value = " Ջրի վարձերի և պարտքերի ցուցակը " & Year(Date.Parse(pMecaguyn, OldCI)) & "թ-ի " _
+                            & HayerenAmis(Month(Date.Parse(pMecaguyn, OldCI))) & " ամսվա համար"
 
                 .Cells(1, 1).Font.Size = 10
                 .Cells(1, 1).Font.Bold = True
@@ -517,7 +518,7 @@ Module Module_Himnakan
                     .Cells(pIndex, 3).HorizontalAlignment = 2
 
                     ' Բաժանորդի նախորդ ամսվա ծախսի և վարձի ստացումը
-                    QanakGumar = IDCaxsPartq(CLng(RowI(0).ToString), CType(pMecaguyn, Date))
+                    QanakGumar = IDCaxsPartq(CLng(RowI(0).ToString), Date.Parse(pMecaguyn, OldCI))
 
                     .Cells(pIndex, 4).Value = QanakGumar.Qanak ' Ծախսը խ/մ
                     .Cells(pIndex, 5).Value = QanakGumar.Gumar ' Վարձ

@@ -1,22 +1,22 @@
 Public Class ReportCaxser
     Public pZapros As String
     Private Sub ReportCaxser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        DateTimePicker2.Value = Format(Date.Now, "dd/MM/yyyy")
-        DateTimePicker3.Value = Format(Date.Now, "dd/MM/yyyy")
+        DateTimePicker2.Value = Date.Today
+        DateTimePicker3.Value = Date.Today
 
         Dim ClDU As New ClassDataUtil
         Dim murh, Criteria As String
         Criteria = ClDU.VeradarcruArgeqn("Select Max(Amsativ) As Mecaguyn From Debts", "Mecaguyn")
         If Trim(Criteria) <> "" Then
-            ' Rebuilds the newest Debts date as day-first text for the first of its month. Reading
-            ' it back as a date relies on the current culture putting the day before the month.
-            Criteria = "01" & "/" & Month(Criteria) & "/" & Year(Criteria)
+            ' Rebuilds the newest Debts date as the first of its month, held as text in the
+            ' current culture and read back in it.
+            Criteria = DateSerial(Year(Criteria), Month(Criteria), 1)
             DateTimePicker2.Value = Criteria
-            ' Criteria still holds "01/m/yyyy" here, so the month and year are re-read from it. A
-            ' 30-day month gives "30/m/yyyy", making the range cover the whole month of the latest
-            ' entry.
+            ' Criteria still holds the first of the month here, so the month and year are re-read
+            ' from it. A 30-day month gives its 30th, making the range cover the whole month of
+            ' the latest entry.
             Dim opr As Integer = Date.DaysInMonth(Year(Criteria), Month(Criteria))
-            Criteria = opr & "/" & Month(Criteria) & "/" & Year(Criteria)
+            Criteria = DateSerial(Year(Criteria), Month(Criteria), opr)
             DateTimePicker3.Value = Criteria
         Else
             Dim frm As New FormHaxordagrutyun
@@ -27,7 +27,7 @@ Public Class ReportCaxser
 
         ' Access date literals between # signs are read month-first whatever the locale, so
         ' MM/dd/yyyy is required. Both ends are inclusive.
-        pZapros = " WHERE Debts.Amsativ >= #" & Format(DateTimePicker2.Value, "MM/dd/yyyy") & "# And Debts.Amsativ <= #" & Format(DateTimePicker3.Value, "MM/dd/yyyy") & "#"
+        pZapros = " WHERE Debts.Amsativ >= #" & Format(DateTimePicker2.Value, "MM\/dd\/yyyy") & "# And Debts.Amsativ <= #" & Format(DateTimePicker3.Value, "MM\/dd\/yyyy") & "#"
 
         DataGridView2.DataSource = Nothing
         DataGridView2.Rows.Clear()
@@ -132,7 +132,11 @@ Public Class ReportCaxser
         adapter.SelectCommand = command
         Dim table As New DataTable
         table.Locale = Globalization.CultureInfo.InvariantCulture
-        adapter.Fill(table)
+        Try
+            adapter.Fill(table)
+        Finally
+            connection.Close()
+        End Try
         Return table
     End Function
     Sub TarmacruTvyalnern()
@@ -144,7 +148,7 @@ Public Class ReportCaxser
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Replaces any filter built in the find form with the date range alone.
-        pZapros = " WHERE Debts.Amsativ >= #" & Format(DateTimePicker2.Value, "MM/dd/yyyy") & "# And Debts.Amsativ <= #" & Format(DateTimePicker3.Value, "MM/dd/yyyy") & "#"
+        pZapros = " WHERE Debts.Amsativ >= #" & Format(DateTimePicker2.Value, "MM\/dd\/yyyy") & "# And Debts.Amsativ <= #" & Format(DateTimePicker3.Value, "MM\/dd\/yyyy") & "#"
         TarmacruTvyalnern()
     End Sub
     Private Sub DataGridView2_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridView2.CellFormatting
@@ -263,6 +267,7 @@ Public Class ReportCaxser
         Dim radHam As RadioButton = CType(but.Parent.Controls(9).Controls(1), RadioButton)
         Dim tarvc As DateTimePicker = CType(but.Parent.Controls(5), DateTimePicker)
         ' Both a field and an operator must be selected before a condition is added.
+        If cucak.SelectedItem Is Nothing Or Harcuyt.SelectedItem Is Nothing Then Exit Sub
         Dim SidLabel As String = cucak.SelectedItem.ToString & " " & Harcuyt.SelectedItem.ToString
         Dim bacX As ImClacner.MyCucakEl = cucak.SelectedItem
         Dim HashvSid As String = bacX.ID
@@ -271,7 +276,7 @@ Public Class ReportCaxser
                 HashvSid = HashvSid & " " & Harcuyt.SelectedItem.ToString()
                 ' Month-first for the Access date literal. The label shows the date in the local
                 ' format instead.
-                HashvSid = HashvSid & " #" & Format(tarvc.Value, "MM/dd/yyyy") & "#"
+                HashvSid = HashvSid & " #" & Format(tarvc.Value, "MM\/dd\/yyyy") & "#"
                 SidLabel = SidLabel & " " & CType(tarvc.Value, Date)
             Case "LastName"
                 HashvSid = HashvSid & " " & Harcuyt.SelectedItem.ToString()
@@ -320,9 +325,10 @@ Public Class ReportCaxser
                     frm.ShowDialog()
                     Return
                 End If
-                ' The number is inserted unquoted after the IsNumeric check. On a failed check
-                ' nothing is added and the selections stay as they were.
-                HashvSid = HashvSid & " " & Trim(Mutquyt.Text)
+                ' The number is inserted unquoted after the IsNumeric check, read in the culture
+                ' that checked it and written with a dot. On a failed check nothing is added and the
+                ' selections stay as they were.
+                HashvSid = HashvSid & " " & CDbl(Mutquyt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 SidLabel = SidLabel & " " & Trim(Mutquyt.Text)
             Case "money"
                 HashvSid = HashvSid & " " & Harcuyt.SelectedItem.ToString()
@@ -332,7 +338,7 @@ Public Class ReportCaxser
                     frm.ShowDialog()
                     Return
                 End If
-                HashvSid = HashvSid & " " & Trim(Mutquyt.Text)
+                HashvSid = HashvSid & " " & CDbl(Mutquyt.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 SidLabel = SidLabel & " " & Trim(Mutquyt.Text)
         End Select
 

@@ -6,9 +6,9 @@ Public Class ReportVcharumner
     Public pZapros As String
 
     Private Sub ReportVcharumner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Round-tripping through text drops the time of day, so both pickers hold midnight.
-        DateTimePicker2.Value = CDate(Format(Date.Now, "dd/MM/yyyy"))
-        DateTimePicker3.Value = CDate(Format(Date.Now, "dd/MM/yyyy"))
+        ' Today without the time of day, so both pickers hold midnight.
+        DateTimePicker2.Value = Date.Today
+        DateTimePicker3.Value = Date.Today
 
         Dim pMecAmsativ As String
         ' An empty result means there are no payments. The form then returns before building
@@ -18,10 +18,10 @@ Public Class ReportVcharumner
             ' Widens the range to the whole month of the latest payment. A latest payment on day
             ' 17 of month 3 gives day 1 through day 31 of month 3. February of a leap year ends on
             ' 29.
-            pMecAmsativ = "01/" & CStr(Month(CDate(pMecAmsativ))) & "/" & CStr(Year(CDate(pMecAmsativ)))
+            pMecAmsativ = CStr(DateSerial(Year(CDate(pMecAmsativ)), Month(CDate(pMecAmsativ)), 1))
             DateTimePicker2.Value = CDate(pMecAmsativ)
             Dim pAmsi_Ories As Integer = Date.DaysInMonth(Year(CDate(pMecAmsativ)), Month(CDate(pMecAmsativ)))
-            pMecAmsativ = CStr(pAmsi_Ories) & "/" & CStr(Month(CDate(pMecAmsativ))) & "/" & CStr(Year(CDate(pMecAmsativ)))
+            pMecAmsativ = CStr(DateSerial(Year(CDate(pMecAmsativ)), Month(CDate(pMecAmsativ)), pAmsi_Ories))
             DateTimePicker3.Value = CDate(pMecAmsativ)
         Else
             Dim Haxordagrutyun As New FormHaxordagrutyun
@@ -32,7 +32,7 @@ Public Class ReportVcharumner
 
         ' Access date literals are read month-first, hence MM/dd inside the # marks. Both bounds
         ' are inclusive.
-        pZapros = " WHERE Payments.Amsativ >= #" & Format(DateTimePicker2.Value, "MM/dd/yyyy") & "# And Payments.Amsativ <= #" & Format(DateTimePicker3.Value, "MM/dd/yyyy") & "#"
+        pZapros = " WHERE Payments.Amsativ >= #" & Format(DateTimePicker2.Value, "MM\/dd\/yyyy") & "# And Payments.Amsativ <= #" & Format(DateTimePicker3.Value, "MM\/dd\/yyyy") & "#"
 
         DataGridView2.DataSource = Nothing
         DataGridView2.Rows.Clear()
@@ -141,7 +141,11 @@ Public Class ReportVcharumner
         Dim table As New DataTable
         ' Comparisons and sorting inside this table use invariant culture.
         table.Locale = System.Globalization.CultureInfo.InvariantCulture
-        dataAdapter.Fill(table)
+        Try
+            dataAdapter.Fill(table)
+        Finally
+            oConn.Close()
+        End Try
 
         Return table
 
@@ -169,7 +173,7 @@ Public Class ReportVcharumner
 
         ' Replaces any and/or filter with the picked date range. A start after the end returns no
         ' rows.
-        pZapros = " WHERE Payments.Amsativ >= #" & Format(DateTimePicker2.Value, "MM/dd/yyyy") & "# And Payments.Amsativ <= #" & Format(DateTimePicker3.Value, "MM/dd/yyyy") & "#"
+        pZapros = " WHERE Payments.Amsativ >= #" & Format(DateTimePicker2.Value, "MM\/dd\/yyyy") & "# And Payments.Amsativ <= #" & Format(DateTimePicker3.Value, "MM\/dd\/yyyy") & "#"
         TarmacruTvyalnern()
 
     End Sub
@@ -325,6 +329,8 @@ Public Class ReportVcharumner
 
         Dim DateTimePicker_T As DateTimePicker = CType(Button_T.Parent.Controls(5), DateTimePicker)
 
+        ' A condition needs both a field and an operator; without either nothing is added.
+        If ayloComboBox.SelectedItem Is Nothing Or bacetrComboBox.SelectedItem Is Nothing Then Exit Sub
         'Form the row of text labels
         Dim pagiEl As String = ayloComboBox.SelectedItem.ToString & " " & bacetrComboBox.SelectedItem.ToString
 
@@ -341,7 +347,7 @@ Public Class ReportVcharumner
                 pagiID = pagiID & " " & bacetrComboBox.SelectedItem.ToString
 
                 'Form both the text and id labels
-                pagiID = pagiID & " #" & Format(DateTimePicker_T.Value, "MM/dd/yyyy") & "#"
+                pagiID = pagiID & " #" & Format(DateTimePicker_T.Value, "MM\/dd\/yyyy") & "#"
 
                 pagiEl = pagiEl & " " & DateTimePicker_T.Value
 
@@ -397,7 +403,8 @@ Public Class ReportVcharumner
                 pagiID = pagiID & " " & bacetrComboBox.SelectedItem.ToString
 
                 ' The amount goes into the SQL unquoted, so it must be numeric. Empty text also
-                ' fails this check, and no condition is added.
+                ' fails this check, and no condition is added. It is read in the culture that
+                ' checked it and written with a dot.
                 If IsNumeric(bacvoComboBox.Text) = False Then
                     Dim Haxordagrutyun As New FormHaxordagrutyun
                     Haxordagrutyun.Lab_SMS.Text = "Ներմուծեք թիվ"
@@ -405,7 +412,7 @@ Public Class ReportVcharumner
                     Return
                 End If
 
-                pagiID = pagiID & " " & Trim(bacvoComboBox.Text)
+                pagiID = pagiID & " " & CDbl(bacvoComboBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 pagiEl = pagiEl & " " & Trim(bacvoComboBox.Text)
 
         End Select

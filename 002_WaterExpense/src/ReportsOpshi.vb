@@ -132,7 +132,7 @@ Public Class ReportsOpshi
         If Trim(amsativ) <> "" Then
             ' The day is always replaced by 1, so the title and the payments query below both work
             ' from the first day of the latest billing month in Debts.
-            amsativ = "1/" & DateAndTime.Month(CDate(amsativ)) & "/" & DateAndTime.Year(CDate(amsativ))
+            amsativ = DateSerial(DateAndTime.Year(CDate(amsativ)), DateAndTime.Month(CDate(amsativ)), 1)
         Else
             ' With no rows in Debts there is no billing month, so the grid is left empty (it was
             ' already cleared above) and the window title is not set.
@@ -174,7 +174,7 @@ Public Class ReportsOpshi
                 pGrid.Rows(SHaxoxIndex).Cells(6).Value = S_LeghatomsDataObj.VeradarcruArgeqn("SELECT SUM(money) As Gumar " & _
                                                                                                "FROM Payments " & _
                                                                                                "WHERE (WaterUserID = " & S_LeghatomsDataRow.Item(0).ToString & ") " & _
-                                                                                               "AND (Amsativ >= #" & Format(CDate(amsativ), "MM/dd/yyyy") & "# );", "Gumar")
+                                                                                               "AND (Amsativ >= #" & Format(CDate(amsativ), "MM\/dd\/yyyy") & "# );", "Gumar")
 
                 pGrid.Rows(SHaxoxIndex).Cells(7).Value = S_LeghatomsDataObj.VeradarcruArgeqn("Select Balans From UserBalans Where ID = " & S_LeghatomsDataRow.Item(0).ToString, "Balans")
 

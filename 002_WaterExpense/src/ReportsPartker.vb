@@ -103,7 +103,11 @@ Public Class ReportsPartker
         ' InvariantCulture keeps comparisons and formatting in the table independent of the
         ' machine's culture.
         dbDataSet.Locale = System.Globalization.CultureInfo.InvariantCulture
-        sda.Fill(dbDataSet)
+        Try
+            sda.Fill(dbDataSet)
+        Finally
+            con.Close()
+        End Try
         Return dbDataSet
     End Function
     Public Sub TarmacruTvyalnern()
@@ -121,8 +125,8 @@ Public Class ReportsPartker
         If IsNumeric(TextBox4.Text) = True Then
             ' The operator items carry a leading space (" =", " >"), which keeps them apart from
             ' the column name. IsNumeric guards the number, which goes into the SQL without
-            ' quotes.
-            pZapros = " WHERE UserBalans.Balans " & ComboBox3.SelectedItem & TextBox4.Text
+            ' quotes, read in the culture that checked it and written with a dot.
+            pZapros = " WHERE UserBalans.Balans " & ComboBox3.SelectedItem & CDbl(TextBox4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
             TarmacruTvyalnern()
 
         Else
@@ -250,6 +254,8 @@ Public Class ReportsPartker
         Dim LRadioButtonOr As RadioButton = DirectCast(ButtonX.Parent.Controls(9).Controls(1), RadioButton)
         Dim pDate1 As DateTimePicker = DirectCast(ButtonX.Parent.Controls(5), DateTimePicker)
 
+        ' A condition needs both a field and an operator; without either nothing is added.
+        If LComboBox2.SelectedItem Is Nothing Or LComboBox1.SelectedItem Is Nothing Then Exit Sub
         ' pMutq is the text shown in the list, and pVendacsArj is the SQL stored as the item's ID.
         Dim pMutq As String = LComboBox2.SelectedItem.ToString & " " & LComboBox1.SelectedItem.ToString
         Dim pTesak As ImClacner.MyCucakEl = CType(LComboBox2.SelectedItem, ImClacner.MyCucakEl)
@@ -298,15 +304,16 @@ Public Class ReportsPartker
                 End If
             Case "Balans"
                 pVendacsArj = pVendacsArj & " " & LComboBox1.SelectedItem.ToString
-                ' A balance condition needs a number because it is placed in the SQL unquoted.
-                ' Otherwise the user is warned and nothing is added to the list.
+                ' A balance condition needs a number because it is placed in the SQL unquoted,
+                ' read in the culture IsNumeric checked it in and written with a dot. Otherwise the
+                ' user is warned and nothing is added to the list.
                 If Not IsNumeric(TextBox1.Text) Then
                     Dim pForm As New FormHaxordagrutyun
                     pForm.Lab_SMS.Text = "Ներմուծեք թիվ"
                     pForm.ShowDialog()
                     Return
                 Else
-                    pVendacsArj = pVendacsArj & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " " & CDbl(TextBox1.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     pMutq = pMutq & " " & Trim(TextBox1.Text)
                 End If
         End Select

@@ -42,8 +42,8 @@ Public Class ReportsWord
     End Sub
 
     Public Sub SaveDocAs(ByVal strFileName As String)
-        ' Swaps "docx" for "doc", so "C:\Reports\May.docx" is saved as "C:\Reports\May.doc".
-        Dim strFile As String = strFileName.Replace("docx", "doc")
+        ' The extension becomes .doc, so "C:\Reports\May.docx" is saved as "C:\Reports\May.doc".
+        Dim strFile As String = IO.Path.ChangeExtension(strFileName, "doc")
         ' Format 0 is wdFormatDocument, the older binary format.
         oDoc.SaveAs(strFile, 0)
     End Sub

@@ -116,7 +116,11 @@ Public Class Sakagner
         dataTable.Locale = System.Globalization.CultureInfo.InvariantCulture
 
         ' fill the datatable
-        MyCommand.Fill(dataTable)
+        Try
+            MyCommand.Fill(dataTable)
+        Finally
+            MyConn.Close()
+        End Try
 
         ' return the datatable
         Return dataTable

@@ -21,7 +21,7 @@ Public Class SakagnerAddEdit
         ' first.
         DateTimePicker1.Format = DateTimePickerFormat.Custom
         DateTimePicker1.CustomFormat = "dd/MM/yyyy"
-        DateTimePicker1.Value = Format(Date.Now, "dd/MM/yyyy")
+        DateTimePicker1.Value = Date.Today
 
         ' Only an edit loads the stored row. An add starts with an empty amount and today's date.
         If pXmbagrum > 0 Then
@@ -95,8 +95,8 @@ Public Class SakagnerAddEdit
         ' OleDb binds parameters by position, not name, so Gumar must be added before Amsativ to
         ' match both statements.
         Dim myParam1 As New OleDb.OleDbParameter("@Gumar", OleDb.OleDbType.Double)
-        ' Val reads "12.5" as 12.5.
-        myParam1.Value = Val(TextBox2.Text.ToString)
+        ' CDbl reads the amount in the culture that IsNumeric checked it in: "1,500" is 1500.
+        myParam1.Value = CDbl(TextBox2.Text)
         objCommand.Parameters.Add(myParam1)
 
         Dim myParam2 As New OleDb.OleDbParameter("@Amsativ", OleDb.OleDbType.Date)

@@ -116,7 +116,11 @@ Public Class UserID
         Dim table As DataTable = New DataTable()
         ' Sorting and string comparison in the table follow the invariant culture, not the user's.
         table.Locale = System.Globalization.CultureInfo.InvariantCulture
-        adp.Fill(table)
+        Try
+            adp.Fill(table)
+        Finally
+            sqlConnection.Close()
+        End Try
         Return table
     End Function
 

@@ -112,7 +112,11 @@ Public Class Vcharumner
         ' String comparison, sorting and filtering in this table use invariant culture instead of
         ' the machine's regional settings.
         DT.Locale = System.Globalization.CultureInfo.InvariantCulture
-        da.Fill(DT)
+        Try
+            da.Fill(DT)
+        Finally
+            con.Close()
+        End Try
         Return DT
     End Function
 
@@ -395,6 +399,8 @@ Public Class Vcharumner
         Dim tRadioButton As RadioButton = CType(tButton.Parent.Controls(9).Controls(1), RadioButton)
         Dim tDatePick As DateTimePicker = CType(tButton.Parent.Controls(5), DateTimePicker)
 
+        ' A condition needs both a field and an operator; without either nothing is added.
+        If tCBoxN.SelectedItem Is Nothing Or tCBoxL.SelectedItem Is Nothing Then Exit Sub
         Dim tText As String = tCBoxN.SelectedItem.ToString & " " & tCBoxL.SelectedItem.ToString
 
         Dim tMyCucakEl As ImClacner.MyCucakEl = tCBoxN.SelectedItem
@@ -403,9 +409,10 @@ Public Class Vcharumner
         Select Case tMyCucakEl.ID
             Case "Amsativ"
                 tField = tField & " " & tCBoxL.SelectedItem.ToString
-                ' The #...# literal is read month first, hence MM/dd/yyyy. tText shows the local
-                ' date format and is for display only.
-                tField = tField & " #" & Format(tDatePick.Value, "MM/dd/yyyy") & "#"
+                ' The #...# literal is read month first, hence MM/dd/yyyy, its slashes escaped so
+                ' that no other date separator replaces them. tText shows the local date format
+                ' and is for display only.
+                tField = tField & " #" & Format(tDatePick.Value, "MM\/dd\/yyyy") & "#"
                 tText = tText & " " & tDatePick.Value
             Case "LastName"
                 tField = tField & " " & tCBoxL.SelectedItem.ToString
@@ -451,14 +458,15 @@ Public Class Vcharumner
             Case "money"
                 tField = tField & " " & tCBoxL.SelectedItem.ToString
                 ' A non-numeric amount shows a message and adds nothing. A numeric amount is
-                ' inserted without quotes.
+                ' inserted without quotes, read in the culture IsNumeric checked it in and written
+                ' with a dot.
                 If IsNumeric(tCBoxA.Text) = False Then
                     Dim ElFormHaxordagrutyun As New FormHaxordagrutyun()
                     ElFormHaxordagrutyun.Lab_SMS.Text = "Ներմուծեք թիվ"
                     ElFormHaxordagrutyun.ShowDialog()
                     Exit Sub
                 Else
-                    tField = tField & " " & Trim(tCBoxA.Text)
+                    tField = tField & " " & CDbl(tCBoxA.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     tText = tText & " " & Trim(tCBoxA.Text)
                 End If
         End Select

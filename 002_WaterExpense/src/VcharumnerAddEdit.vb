@@ -37,7 +37,7 @@ Public Class VcharumnerAddEdit
         Me.GroupBox1.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         ' Changing the date raises ValueChanged. In add mode that runs a lookup with the
         ' still-empty number.
-        Me.DateTimePicker1.Value = Format(Date.Now(), "dd/MM/yyyy")
+        Me.DateTimePicker1.Value = Date.Today
         Me.txtHamar.Text = ""
         Call Zroyakan()
 
@@ -155,7 +155,7 @@ Public Class VcharumnerAddEdit
             vValueMsg01.ShowDialog()
             Exit Sub
         End If
-        If Val(txtGumar.Text) <= 0 Then
+        If txtGumar.Value <= 0 Then
             Dim vValueMsg01 As Water_Expense.FormHaxordagrutyun
             vValueMsg01 = New Water_Expense.FormHaxordagrutyun
             vValueMsg01.Lab_SMS.Text = "Լրացրու վճարում դաշտը:"
@@ -187,7 +187,7 @@ Public Class VcharumnerAddEdit
         myCommand.Parameters.Add(p1)
 
         Dim p2 As OleDb.OleDbParameter = New OleDb.OleDbParameter("@money", OleDbType.Double)
-        p2.Value = Val(txtGumar.Text)
+        p2.Value = txtGumar.Value
         myCommand.Parameters.Add(p2)
 
         Dim p3 As OleDb.OleDbParameter = New OleDb.OleDbParameter("@Amsativ", OleDbType.Date)
@@ -271,7 +271,7 @@ Public Class VcharumnerAddEdit
         pGrid.Rows(IndexRow).Cells(7).Value = Me.labPartqAmis.Text
         ' Debt left after this payment. For example, a balance of 5000 less a payment of 3000
         ' gives 2000.
-        pGrid.Rows(IndexRow).Cells(8).Value = Val(Me.labPartq.Text) - Val(Me.txtGumar.Text)
+        pGrid.Rows(IndexRow).Cells(8).Value = Val(Me.labPartq.Text) - Me.txtGumar.Value
         pGrid.Rows(IndexRow).Cells(9).Value = Format(Me.DateTimePicker1.Value, "dd/MM/yyyy")
     End Sub
 

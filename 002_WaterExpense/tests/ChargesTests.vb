@@ -49,23 +49,26 @@ Public Class ChargesTests
     End Sub
 
     ' The calculator boxes hold "0" when nothing is typed: a charge with neither volume nor amount
-    ' is refused, one with the amount alone is saved.
+    ' is refused, one with the amount alone is saved. Under month-first regional settings the
+    ' dialog opens on today, and "1,800" is 1800.
     <Fact>
     Public Sub Add_NeedsVolumeOrAmount()
         NewDatabase()
         Exec("INSERT INTO WaterUsers (FirstName, LastName) VALUES ('Արամ', 'Պետրոսյան')")
         Formner.FormMain.Show()
         Formner.FormMain.ToolStripMenuItem2.PerformClick()
-        Dim L = Formner.CaxsPartq, Chgrvac As String = ""
+        Dim L = Formner.CaxsPartq, Chgrvac As String = "", Aysor As Date, sms As List(Of String) = Nothing
         Try
-            Dim sms = WithMessages(Sub() Modal(Of CaxsPartqAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
+            Mshakuyt("en-US", Sub() sms = WithMessages(Sub() Modal(Of CaxsPartqAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
                 Sub(D)
+                    Aysor = D.DateTimePicker1.Value
                     D.txtHamar.Text = "1"
                     D.Button1.PerformClick()
                     Chgrvac = Partqer()
-                    D.txtGumar.Text = "1800"
+                    D.txtGumar.Text = "1,800"
                     D.Button1.PerformClick()
-                End Sub))
+                End Sub)))
+            Assert.Equal(Date.Today, Aysor)
             Assert.Equal({"Լրացրու ջրի ծախսը կամ ծախսված ջրի գումարը:"}, sms)
             Assert.Equal("", Chgrvac)
             Assert.Equal("1 0 1800", Partqer())

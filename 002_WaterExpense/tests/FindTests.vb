@@ -45,7 +45,8 @@ Public Class FindTests
         End Try
     End Sub
 
-    ' The date goes through the picker; "Or" is the other radio button of the group.
+    ' The date goes through the picker, here under regional settings with dots between a date's
+    ' parts; "Or" is the other radio button of the group.
     <Fact>
     Public Sub CaxsPartqFind_DateOrLastName_FiltersPayments()
         Bajanordner()
@@ -53,7 +54,7 @@ Public Class FindTests
         Dim L As New Vcharumner
         Try
             Dim F = Bacel(Of CaxsPartqFind)(L, Sub() L.ToolStripButton1.PerformClick())
-            Mutq(F, "Amsativ", "=", New Date(2020, 3, 5))
+            Mshakuyt("de-DE", Sub() Mutq(F, "Amsativ", "=", New Date(2020, 3, 5)))
             Assert.True(F.DateTimePicker1.Visible)
             F.RadioButtonOr.Checked = True
             Mutq(F, "LastName", "LIKE", "Սարգ")
@@ -65,7 +66,7 @@ Public Class FindTests
     End Sub
 
     ' Untouched date pickers read as empty, so only the name filters; a start date set alone
-    ' narrows to that date.
+    ' narrows to that date, also under regional settings with dots between a date's parts.
     <Fact>
     Public Sub CucmunqFind_LastName_ThenStartDate_FiltersReadings()
         Bajanordner()
@@ -81,11 +82,37 @@ Public Class FindTests
             F = Bacel(Of CucmunqFind)(L, Sub() L.ToolStripButton1.PerformClick())
             F.TextBox2.Text = "Պող"
             F.DateTimePicker1.Value = New Date(2020, 2, 20)
-            F.ButtonFilter.PerformClick()
+            Mshakuyt("de-DE", Sub() F.ButtonFilter.PerformClick())
             Assert.Equal({"30"}, Toxer(Cank(L), "Cucmunq"))
         Finally
             L.Close()
         End Try
+    End Sub
+
+    ' In each list's query builder, the add button with no field or operator chosen adds nothing,
+    ' and a number with a thousands separator ("1,000") is read as that number.
+    <Fact>
+    Public Sub CaxsPartqFind_EveryList_NothingChosen_GroupedNumber()
+        Bajanordner()
+        Exec("INSERT INTO Debts (WaterUserID, WaterExpense, money, Amsativ) VALUES (1, 3, 150, '2020-01-01'), (2, 30, 1500, '2020-01-01')")
+        Exec("INSERT INTO Payments (WaterUserID, money, Amsativ) VALUES (1, 100, '2020-01-05'), (3, 1200, '2020-01-06')")
+        Dim Stugel = Sub(L As Form, pKochak As Action, pDasht As String, pMnac As String)
+                         Try
+                             Dim F = Bacel(Of CaxsPartqFind)(L, pKochak)
+                             F.ButtonMutq.PerformClick()
+                             Assert.Empty(F.ListBox1.Items)
+                             Mutq(F, pDasht, "<", "1,000")
+                             F.ButtonFilter.PerformClick()
+                             Assert.Equal(pMnac, String.Join(" ", Toxer(Cank(L), pDasht)))
+                         Finally
+                             L.Close()
+                         End Try
+                     End Sub
+        Dim C As New CaxsPartq : Stugel(C, Sub() C.ToolStripButton1.PerformClick(), "money", "150")
+        Dim V As New Vcharumner : Stugel(V, Sub() V.ToolStripButton1.PerformClick(), "money", "100")
+        Dim RC As New ReportCaxser : Stugel(RC, Sub() RC.Button3.PerformClick(), "money", "150")
+        Dim RV As New ReportVcharumner : Stugel(RV, Sub() RV.Button3.PerformClick(), "money", "100")
+        Dim RP As New ReportsPartker : Stugel(RP, Sub() RP.Button3.PerformClick(), "Balans", "50 -1200")
     End Sub
 
     <Fact>

@@ -57,22 +57,30 @@ Public Class PaymentsTests
     End Sub
 
     ' A division by zero leaves "Error" in the payment box: the payment is refused, not saved.
+    ' Under month-first regional settings the dialog opens on today, and "1,000" is saved as 1000.
     <Fact>
-    Public Sub Add_RefusesErrorAmount()
+    Public Sub Add_RefusesErrorAmount_SavesGroupedAmount()
         NewDatabase()
         Exec("INSERT INTO WaterUsers (FirstName, LastName) VALUES ('Արամ', 'Պետրոսյան')")
         Formner.FormMain.Show()
         Formner.FormMain.ToolStripButton4.PerformClick()
-        Dim L = Formner.Vcharumner
+        Dim L = Formner.Vcharumner, Chgrvac As String = "", Aysor As Date, sms As List(Of String) = Nothing
         Try
-            Dim sms = WithMessages(Sub() Modal(Of VcharumnerAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
+            Mshakuyt("en-US", Sub() sms = WithMessages(Sub() Modal(Of VcharumnerAddEdit)(Sub() L.ToolStripButton4.PerformClick(),
                 Sub(D)
+                    Aysor = D.DateTimePicker1.Value
                     D.txtHamar.Text = "1" : D.CuycTurBazayic(1)
                     D.txtGumar.Text = "Error"
                     D.Button1.PerformClick()
-                End Sub))
+                    Chgrvac = Vcharumner()
+                    D.txtHamar.Text = "1" : D.CuycTurBazayic(1)
+                    D.txtGumar.Text = "1,000"
+                    D.Button1.PerformClick()
+                End Sub)))
+            Assert.Equal(Date.Today, Aysor)
             Assert.Equal({"Լրացրու վճարում դաշտը:"}, sms)
-            Assert.Equal("", Vcharumner())
+            Assert.Equal("", Chgrvac)
+            Assert.Equal("1 1000", Vcharumner())
         Finally
             Formner.VcharumnerAddEdit.Dispose()
             Formner.FormMain.Close()

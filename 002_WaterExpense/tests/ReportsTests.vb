@@ -14,13 +14,14 @@ End Module
 
 ' The reports, each opened from FormMain's menu.
 Public Class ReportsTests
-    ' The latest charge month in the title; per active subscriber the name under Բաժանորդ (issue
-    ' 10), address, last readings, the month before's use and charge, March payments, balance.
+    ' The latest charge month in the title, also under month-first regional settings; per active
+    ' subscriber the name under Բաժանորդ (issue 10), address, last readings, the month before's use
+    ' and charge, March payments, balance.
     <Fact>
     Public Sub ReportsOpshi_MonthList()
         Lcnel()
         Dim M = Glxavor()
-        M.mnuVcharum.PerformClick()
+        Mshakuyt("en-US", Sub() M.mnuVcharum.PerformClick())
         Try
             Assert.Contains("2020թ-ի մարտ", Formner.ReportsOpshi.Text)
             Assert.Equal({"1|Պետրոսյան Արամ|Աբովյան 5|18; 25|5|500|300|500", "2|Սարգսյան Վահե|Թումանյան 3|7|||1000|-300"},
@@ -30,25 +31,27 @@ Public Class ReportsTests
         End Try
     End Sub
 
-    ' Both open on the whole month of the latest entry; the dates chosen then give another range.
+    ' Both open on the whole month of the latest entry, also under month-first regional settings;
+    ' the dates chosen then give another range. Neither keeps its database connection open.
     <Fact>
     Public Sub ReportCaxser_ReportVcharumner_DateRange()
         Lcnel()
         Dim M = Glxavor()
         Try
-            M.mnuCaxser.PerformClick()
+            Mshakuyt("en-US", Sub() M.mnuCaxser.PerformClick())
             Dim C = Formner.ReportCaxser
             Assert.Equal({"1|8|800", "2|7|700"}, Toxer(Cank(C), "WaterUsersID", "WaterExpense", "money"))
             C.DateTimePicker2.Value = New Date(2020, 2, 1) : C.DateTimePicker3.Value = New Date(2020, 2, 29)
             C.Button1.PerformClick()
             Assert.Equal({"1|5|500"}, Toxer(Cank(C), "WaterUsersID", "WaterExpense", "money"))
 
-            M.mnuVcharumner.PerformClick()
+            Mshakuyt("en-US", Sub() M.mnuVcharumner.PerformClick())
             Dim V = Formner.ReportVcharumner
             Assert.Equal({"2|1000", "1|300"}, Toxer(Cank(V), "WaterUsersID", "money"))
             V.DateTimePicker2.Value = New Date(2020, 2, 1) : V.DateTimePicker3.Value = New Date(2020, 2, 29)
             V.Button1.PerformClick()
             Assert.Equal({"1|500"}, Toxer(Cank(V), "WaterUsersID", "money"))
+            Assert.Equal(0, BacKaper())
         Finally
             M.Close()
         End Try

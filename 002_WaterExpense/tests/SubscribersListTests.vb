@@ -6,7 +6,8 @@ Public Class SubscribersListTests
     End Function
 
     ' Active subscribers only; a click on row 0's +/- shows its two meters; each context menu item
-    ' opens its list with that subscriber's rows only; print sends the rows to Excel.
+    ' opens its list with that subscriber's rows only; print sends the rows to Excel. No list
+    ' keeps its database connection open.
     <Fact>
     Public Sub List_Meters_SubscriberLists_Print()
         Lcnel()
@@ -31,6 +32,7 @@ Public Class SubscribersListTests
             Dim pToxer = Excel(Sub() L.ToolStripButton3.PerformClick())
             Assert.Equal(3, pToxer.Length)
             Assert.StartsWith(String.Join(vbTab, {" 2", " Սարգսյան", " Վահե", " ", " Թումանյան", " 3"}), pToxer(2))
+            Assert.Equal(0, BacKaper())
         Finally
             Formner.FormMain.Close()
         End Try

@@ -12,7 +12,8 @@ Public Class TariffsTests
     End Function
 
     ' Add (the dialog stays open for the next), edit from the context menu (the row is reselected),
-    ' a non-numeric amount refused, delete; only the tariff in force today is red.
+    ' a non-numeric amount refused, delete; only the tariff in force today is red. Under
+    ' month-first regional settings the dialog opens on today, and "1,500" is saved as 1500.
     <Fact>
     Public Sub Tariffs_AddEditDelete_InForceRed()
         NewDatabase()
@@ -48,6 +49,16 @@ Public Class TariffsTests
             G.ClearSelection()
             Assert.Empty(WithMessages(Sub() Menu(G, S.ContextMenuStrip1, 1, S.DelToolStripMenuItem)))
             Assert.Equal({"100", "150", "200"}, Toxer(G, "Gumar"))
+
+            Dim Aysor As Date
+            Mshakuyt("en-US", Sub() Modal(Of SakagnerAddEdit)(Sub() S.ToolStripButton4.PerformClick(),
+                Sub(D)
+                    Aysor = D.DateTimePicker1.Value
+                    D.TextBox2.Text = "1,500"
+                    D.Button1.PerformClick()
+                End Sub))
+            Assert.Equal(Date.Today, Aysor)
+            Assert.Equal({"100", "150", "1500", "200"}, Toxer(G, "Gumar"))
         Finally
             Formner.SakagnerAddEdit.Dispose()
             M.Close()

@@ -85,6 +85,24 @@ Friend Module TestSupport
         F.GetType().GetMethod(pAnun, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, pArgs)
     End Sub
 
+    ' Runs pAction under the regional settings pAnun (the thread's culture), then sets them back.
+    Public Sub Mshakuyt(ByVal pAnun As String, ByVal pAction As Action)
+        Dim pHin = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(pAnun)
+        Try
+            pAction()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = pHin
+        End Try
+    End Sub
+
+    ' How many files the process holds open on the test's database: each connection left open
+    ' keeps one.
+    Public Function BacKaper() As Integer
+        Dim pBaza As String = Path.Combine(CStr(AppDomain.CurrentDomain.GetData("DataDirectory")), "WEDB.mdb")
+        Return Directory.GetFiles("/proc/self/fd").Count(Function(f) New Mono.Unix.UnixSymbolicLinkInfo(f).ContentsPath = pBaza)
+    End Function
+
     Public Sub Exec(ByVal pSQL As String)
         If MutqagriBazayum(pSQL) < 0 Then Throw New Exception("SQL failed: " & pSQL)
     End Sub

@@ -102,7 +102,8 @@ Public Class UsersTests
     End Sub
 
     ' FindUser opened from the list's filter button: a last-name prefix, an ID, a registration
-    ' date. Dates not picked add no condition (the subscribers were not registered today).
+    ' date, also under regional settings with dots between a date's parts. Dates not picked add
+    ' no condition (the subscribers were not registered today).
     <Fact>
     Public Sub FindUser_FiltersTheList()
         NewDatabase()
@@ -122,6 +123,9 @@ Public Class UsersTests
             Assert.Equal({"Պետրոսյան", "Պետրովա"}, Filtr(Sub(F) F.txtAzganun.Text = "Պետրո"))
             Assert.Equal({"Սարգսյան"}, Filtr(Sub(F) F.txtID.Text = "3"))
             Assert.Equal({"Պետրոսյան"}, Filtr(Sub(F) F.DateTimePicker1.Value = New Date(2020, 1, 15)))
+            Dim Gtnvac As String() = Nothing
+            Mshakuyt("de-DE", Sub() Gtnvac = Filtr(Sub(F) F.DateTimePicker1.Value = New Date(2020, 2, 3)))
+            Assert.Equal({"Պետրովա", "Սարգսյան"}, Gtnvac)
         Finally
             Formner.FormMain.Close()
         End Try

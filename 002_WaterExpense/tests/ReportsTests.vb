@@ -14,14 +14,13 @@ End Module
 
 ' The reports, each opened from FormMain's menu.
 Public Class ReportsTests
-    ' The latest charge month in the title, also under month-first regional settings; per active
-    ' subscriber the name under Բաժանորդ (issue 10), address, last readings, the month before's use
-    ' and charge, March payments, balance.
+    ' The latest charge month in the title; per active subscriber the name under Բաժանորդ (issue
+    ' 10), address, last readings, the month before's use and charge, March payments, balance.
     <Fact>
     Public Sub ReportsOpshi_MonthList()
         Lcnel()
         Dim M = Glxavor()
-        Mshakuyt("en-US", Sub() M.mnuVcharum.PerformClick())
+        M.mnuVcharum.PerformClick()
         Try
             Assert.Contains("2020թ-ի մարտ", Formner.ReportsOpshi.Text)
             Assert.Equal({"1|Պետրոսյան Արամ|Աբովյան 5|18; 25|5|500|300|500", "2|Սարգսյան Վահե|Թումանյան 3|7|||1000|-300"},

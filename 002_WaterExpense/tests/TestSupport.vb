@@ -97,10 +97,10 @@ Friend Module TestSupport
     End Sub
 
     ' How many files the process holds open on the test's database: each connection left open
-    ' keeps one.
+    ' keeps one. (A descriptor closed since it was listed reads as Nothing.)
     Public Function BacKaper() As Integer
         Dim pBaza As String = Path.Combine(CStr(AppDomain.CurrentDomain.GetData("DataDirectory")), "WEDB.mdb")
-        Return Directory.GetFiles("/proc/self/fd").Count(Function(f) New Mono.Unix.UnixSymbolicLinkInfo(f).ContentsPath = pBaza)
+        Return Directory.GetFiles("/proc/self/fd").Count(Function(f) Mono.Unix.UnixPath.TryReadLink(f) = pBaza)
     End Function
 
     Public Sub Exec(ByVal pSQL As String)

@@ -145,7 +145,7 @@ namespace BoxCalculator
             // GetWindowRect gives screen coordinates, which is what the pop-up form's Location
             // needs; its return value is ignored.
             GetWindowRect(this.Handle, out rect);
-            Point point = new Point((rect.left), (rect.top + this.Height));
+            Point point = new Point(rect.left, rect.top + this.Height);
             // If right-aligning would push the pop-up past the left screen edge, pin it to 0
             // instead.
             if (rect.left + this.Width - calculatorForm.Width < 0)
@@ -189,8 +189,8 @@ namespace BoxCalculator
         private void txtCalculator_KeyPress(object sender, KeyPressEventArgs e)
         {
             TextBox txt = (TextBox)sender;
-            string StrVar;
-            if (e.KeyChar == Convert.ToChar(8))
+            string newText;
+            if (e.KeyChar == '\b')
             // allow backspace char
             {
             }
@@ -209,8 +209,8 @@ namespace BoxCalculator
                 {
                     // Only 1 to 9 replace the lone zero; other keys fall through to normal
                     // validation.
-                    string v = "123456789";
-                    if (v.IndexOf(e.KeyChar.ToString()) >= 0)
+                    string digits = "123456789";
+                    if (digits.IndexOf(e.KeyChar.ToString()) >= 0)
                     {
                         txt.Text = e.KeyChar.ToString();
                         e.Handled = true;
@@ -218,36 +218,36 @@ namespace BoxCalculator
                     }
                 }
                 //  string must be valid double
-                StrVar = txt.Text;
+                newText = txt.Text;
                 // Build the text as it would read after this key: drop any selection, then insert
                 // the char at the caret. "12" with the caret at 1 and key '5' gives "152".
                 if (txt.SelectionLength > 0)
                 {
-                    StrVar = txt.Text.Remove(txt.SelectionStart, txt.SelectionLength);
+                    newText = txt.Text.Remove(txt.SelectionStart, txt.SelectionLength);
                 }
-                StrVar = StrVar.Insert(txt.SelectionStart, e.KeyChar.ToString());
+                newText = newText.Insert(txt.SelectionStart, e.KeyChar.ToString());
                 // A lone minus starts a negative number; "-0" parses, and it also keeps the
                 // operator switch below from opening the calculator.
-                if (StrVar == "-")
-                    StrVar = "-0";
+                if (newText == "-")
+                    newText = "-0";
                 // A lone separator becomes "0" plus the separator, with the caret placed after
                 // both.
-                if (StrVar == System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                if (newText == System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                 {
-                    StrVar = "0" + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator;
-                    txt.Text = StrVar;
+                    newText = "0" + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator;
+                    txt.Text = newText;
                     e.Handled = true;
                     txt.SelectionStart = 2;
                 }
                 // Suppress any key that would leave unparsable text. Operators always fail here,
                 // so they are never inserted, only routed to the calculator.
-                if (!IsValidDouble(StrVar))
+                if (!IsValidDouble(newText))
                 {
                     e.Handled = true;
                 }
-                if (StrVar != "-0")
+                if (newText != "-0")
                 {
-                    switch (Convert.ToChar(e.KeyChar))
+                    switch (e.KeyChar)
                     {
                         case '+':
                         case '-':
@@ -282,19 +282,19 @@ namespace BoxCalculator
         private void txtCalculator_TextChanged(object sender, EventArgs e)
         {
             TextBox txt = (TextBox)sender;
-            string StrVar = txt.Text;
+            string text = txt.Text;
             // The error text is left on screen; the next key press resets it to "0".
-            if (StrVar == "Error")
+            if (text == "Error")
             {
                 return;
             }
 
-            if (StrVar == "-")
-                StrVar = "-0";
+            if (text == "-")
+                text = "-0";
 
             // Unparsable text, such as pasted input, becomes "0" with that zero selected, so the
             // next key replaces it.
-            if (!IsValidDouble(StrVar))
+            if (!IsValidDouble(text))
             {
                 txt.Text = "0";
                 txt.SelectionStart = 0;
@@ -311,7 +311,7 @@ namespace BoxCalculator
             }
         }
         /// <summary>
-        /// Gets the doouble value of the Text property
+        /// Gets the double value of the Text property
         /// </summary>
         public double Value
         {
@@ -364,7 +364,7 @@ namespace BoxCalculator
             {
                 // Backspace drops the last char; on one-char text this leaves an empty string,
                 // which fails parsing and resets to "0" below.
-                if (e.KeyChar == Convert.ToChar(8))
+                if (e.KeyChar == '\b')
                     txtCalculator.Text = txtCalculator.Text.Substring(0, txtCalculator.Text.Length - 1);
                 else
                     txtCalculator.Text = txtCalculator.Text + e.KeyChar.ToString();

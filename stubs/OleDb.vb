@@ -1,8 +1,8 @@
 ' Stand-in for Jet OLE DB (Microsoft.Jet.OLEDB.4.0 through System.Data.OleDb, the Access file
 ' WEDB.mdb), which does not exist here and which Mono's own OleDb cannot open. The work is handed
 ' to SQLite (Mono.Data.Sqlite). It is VB compiled into WaterExpense because a class of the project
-' wins over System.Data's of the same name, where a separate assembly would be ambiguous
-' (DESIGN.md). It keeps only the members the program calls; OleDbType stays System.Data's.
+' wins over System.Data's of the same name, where a separate assembly would be ambiguous.
+' It keeps only the members the program calls; OleDbType stays System.Data's.
 ' - "Data Source=|DataDirectory|\WEDB.mdb": |DataDirectory| is the AppDomain's "DataDirectory"
 '   data, else the program's folder; Provider and the Jet password are ignored. A missing file is
 '   created from WEDB.sql beside the program.
@@ -112,11 +112,11 @@ Namespace Global.System.Data.OleDb
             Return Regex.Replace(pSQL, "(\+\s*)?'(?:[^']|'')*'(\s*\+)?|#(\d{1,2})/(\d{1,2})/(\d{4})#|@@Identity",
                 Function(m As Match) As String
                     If m.Value.StartsWith("#") Then
-                        Dim a As Integer = CInt(m.Groups(3).Value), b As Integer = CInt(m.Groups(4).Value), t As Integer = CInt(m.Groups(5).Value)
-                        If a > 12 OrElse b > Date.DaysInMonth(t, a) Then
-                            Dim c As Integer = a : a = b : b = c
+                        Dim pAmis As Integer = CInt(m.Groups(3).Value), pOr As Integer = CInt(m.Groups(4).Value), pTari As Integer = CInt(m.Groups(5).Value)
+                        If pAmis > 12 OrElse pOr > Date.DaysInMonth(pTari, pAmis) Then
+                            Dim pAmisOr As Integer = pAmis : pAmis = pOr : pOr = pAmisOr
                         End If
-                        Return "'" & JetAmsativ(New Date(t, a, b)) & "'"
+                        Return "'" & JetAmsativ(New Date(pTari, pAmis, pOr)) & "'"
                     ElseIf m.Value.StartsWith("@") Then
                         Return "last_insert_rowid()"
                     End If
@@ -168,8 +168,9 @@ Namespace Global.System.Data.OleDb
         Inherits List(Of OleDbParameter)
 
         Public Overloads Function Add(ByVal pName As String, ByVal pType As OleDbType) As OleDbParameter
-            Add = New OleDbParameter(pName, pType)
-            Add(Add)
+            Dim pParam As New OleDbParameter(pName, pType)
+            Add(pParam)
+            Return pParam
         End Function
     End Class
 

@@ -98,7 +98,7 @@ Public Class FormMain
             Exit Sub
         End If
 
-        Dim NewDirPath As String = ""
+        Dim NewFilePath As String = ""
         Dim iStream As Stream = Nothing
         Dim saveFileDialog1 As New SaveFileDialog()
         Dim FileName As String
@@ -116,17 +116,17 @@ Public Class FormMain
             ' stream must be closed before File.Copy, or the copy fails on the open file.
             iStream = saveFileDialog1.OpenFile()
             If (iStream IsNot Nothing) Then
-                NewDirPath = saveFileDialog1.FileName
+                NewFilePath = saveFileDialog1.FileName
                 iStream.Close()
             End If
         End If
 
         ' The path stays empty when the dialog is cancelled or no stream was returned, so nothing
         ' is copied.
-        If NewDirPath = "" Then Exit Sub
+        If NewFilePath = "" Then Exit Sub
 
         ' Overwrite must stay True, since OpenFile has already created the target file.
-        File.Copy(Arxiv_DBPath, NewDirPath, True)
+        File.Copy(Arxiv_DBPath, NewFilePath, True)
     End Sub
 
     Private Sub mnuCaxser_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCaxser.Click

@@ -168,7 +168,6 @@ Module Module_Himnakan
         Dim oleDbCommand As OleDb.OleDbCommand
         Dim oleDbConnection As OleDb.OleDbConnection
         Dim oleDbDataReader As OleDb.OleDbDataReader
-        Dim CucakelXX As ImClacner.MyCucakEl
 
         sql = "SELECT " & pDashtID & ",  " & pDashtAnun & " FROM " & pTablica & " " & _
                     pZapros & " ORDER BY " & pHert & ";"
@@ -180,8 +179,7 @@ Module Module_Himnakan
             oleDbConnection.Open()
             oleDbDataReader = oleDbCommand.ExecuteReader
             While oleDbDataReader.Read
-                CucakelXX = New ImClacner.MyCucakEl(oleDbDataReader(pDashtID).ToString, oleDbDataReader(pDashtAnun).ToString)
-                dlb.Items.Add(CucakelXX)
+                dlb.Items.Add(New ImClacner.MyCucakEl(oleDbDataReader(pDashtID).ToString, oleDbDataReader(pDashtAnun).ToString))
             End While
             oleDbDataReader.Close()
             Return True
@@ -232,8 +230,8 @@ Module Module_Himnakan
         ' Վերադասավորում է ամսաթվի ձևաչափը կարճ տարբերակի
         Registry.CurrentUser.OpenSubKey("Control Panel\International", True).SetValue("sShortDate", "dd/MM/yyyy")
 
-        Dim FormX As New FormLogin
-        If FormX.ShowDialog = DialogResult.OK Then
+        Dim LoginForm As New FormLogin
+        If LoginForm.ShowDialog = DialogResult.OK Then
             FormMain.ShowDialog()
         End If
     End Sub
@@ -253,7 +251,6 @@ Module Module_Himnakan
         Dim oleDbCommand As OleDb.OleDbCommand
         Dim oleDbConnection As OleDb.OleDbConnection
         Dim oleDbDataReader As OleDb.OleDbDataReader
-        Dim CucakelXX As ImClacner.MyCucakEl
 
         If pChkrk Then
             sql = "SELECT DISTINCT " & pDashtID & ", " & pDashtAnun & " FROM [" & pTablica & "] " & _
@@ -269,8 +266,7 @@ Module Module_Himnakan
             oleDbConnection.Open()
             oleDbDataReader = oleDbCommand.ExecuteReader()
             While oleDbDataReader.Read
-                CucakelXX = New ImClacner.MyCucakEl(oleDbDataReader(pDashtID).ToString, oleDbDataReader(pDashtAnun).ToString)
-                dlb.Items.Add(CucakelXX)
+                dlb.Items.Add(New ImClacner.MyCucakEl(oleDbDataReader(pDashtID).ToString, oleDbDataReader(pDashtAnun).ToString))
             End While
             oleDbDataReader.Close()
         Catch Exception As Exception
@@ -383,9 +379,7 @@ Module Module_Himnakan
     End Function
 
     Public Function KalendarKontrol()
-        Dim KultOldID As System.Globalization.CultureInfo
-        KultOldID = New System.Globalization.CultureInfo("de-DE")
-        Return KultOldID.DateTimeFormat.GetDayName(DayOfWeek.Sunday)
+        Return New System.Globalization.CultureInfo("de-DE").DateTimeFormat.GetDayName(DayOfWeek.Sunday)
     End Function
 
     ' pGrid - ը աղյուսակի անունն է, իսկ pCollID` գունավորվող սյան նոմերը
@@ -399,18 +393,18 @@ Module Module_Himnakan
         Next
     End Sub
 
-    Public Function HajordAmsva1(ByVal pAmis As DateTime) As String
-        Dim pAmsativ, pTari As Integer
+    Public Function HajordAmsva1(ByVal pAmsativ As DateTime) As String
+        Dim pAmis, pTari As Integer
         HajordAmsva1 = ""
-        pAmsativ = Month(pAmis)
-        pTari = Year(pAmis)
-        If pAmsativ = 12 Then
-            pAmsativ = 1
+        pAmis = Month(pAmsativ)
+        pTari = Year(pAmsativ)
+        If pAmis = 12 Then
+            pAmis = 1
             pTari = pTari + 1
         Else
-            pAmsativ = pAmsativ + 1
+            pAmis = pAmis + 1
         End If
-        HajordAmsva1 = pAmsativ & "/1/" & pTari
+        HajordAmsva1 = pAmis & "/1/" & pTari
     End Function
 
     Public Sub AmsvaVcharumnerCank()
@@ -480,15 +474,15 @@ Module Module_Himnakan
                 .Cells(1, 1).Font.Bold = True
                 .Cells(1, 1).HorizontalAlignment = 3
 
-                For pIndexX = 1 To 6
-                    .Cells(2, pIndexX).Font.Size = 10
-                    .Cells(2, pIndexX).Font.Bold = True
-                    .Cells(2, pIndexX).Font.Color = RGB(255, 255, 255)
-                    .Cells(2, pIndexX).Interior.Color = RGB(178, 181, 77)
+                For pSyun = 1 To 6
+                    .Cells(2, pSyun).Font.Size = 10
+                    .Cells(2, pSyun).Font.Bold = True
+                    .Cells(2, pSyun).Font.Color = RGB(255, 255, 255)
+                    .Cells(2, pSyun).Interior.Color = RGB(178, 181, 77)
 
-                    .Cells(2, pIndexX).BorderAround(8)
-                    .Cells(2, pIndexX).EntireColumn.AutoFit() ' ավտոմատ զոր. բջջի չափի
-                    .Cells(2, pIndexX).WrapText = True
+                    .Cells(2, pSyun).BorderAround(8)
+                    .Cells(2, pSyun).EntireColumn.AutoFit() ' ավտոմատ զոր. բջջի չափի
+                    .Cells(2, pSyun).WrapText = True
                 Next
                 '  Նախորոշում ենք գծապատկերների վերնախորագրերը
                 .Cells(2, 1).Value = "Ազգանուն Անուն"
@@ -525,11 +519,11 @@ Module Module_Himnakan
                     .Cells(pIndex, 6).Value = CDU.VeradarcruArgeqn("Select Balans From UserBalans" _
                                     & " Where ID = " & RowI(0).ToString, "Balans")  ' Պարտքը
 
-                    For pIndexI = 1 To 6
-                        .Cells(pIndex, pIndexI).WrapText = True
-                        .Cells(pIndex, pIndexI).Font.Size = 8
-                        .Cells(pIndex, pIndexI).Font.Bold = False
-                        .Cells(pIndex, pIndexI).BorderAround(8)
+                    For pSyun = 1 To 6
+                        .Cells(pIndex, pSyun).WrapText = True
+                        .Cells(pIndex, pSyun).Font.Size = 8
+                        .Cells(pIndex, pSyun).Font.Bold = False
+                        .Cells(pIndex, pSyun).BorderAround(8)
                     Next
                     pIndex = pIndex + 1
                 Next

@@ -16,21 +16,16 @@ Public Class TextBoxDate
     ''' one rewrite and the next pass checks the new text.
     ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        Dim x As String
-        Dim y As String
         ' A rewrite of the text puts the caret back at the start; the next key goes after the text.
         TextBox1.SelectionStart = TextBox1.Text.Length
 
         If TextBox1.Text.Length = 6 Then
-            x = ControlChars.Lf
-            TextBox1.Text = TextBox1.Text.Replace(x, "0")
+            TextBox1.Text = TextBox1.Text.Replace(vbLf, "0")
         End If
 
 
         If TextBox1.Text.Length = 1 AndAlso TextBox1.Text = "0" Then
-            x = CStr(ControlChars.NullChar)
-
-            TextBox1.Text = TextBox1.Text.Replace("0", x)
+            TextBox1.Text = TextBox1.Text.Replace("0", vbNullChar)
             Return
         End If
 
@@ -42,10 +37,7 @@ Public Class TextBoxDate
 
         If TextBox1.Text.Length = 3 AndAlso TextBox1.Text.Chars(1) = " " Then
 
-            x = CStr(ControlChars.NullChar)
-            y = CStr(ControlChars.Lf)
-
-            TextBox1.Text = TextBox1.Text.Replace(y, x)
+            TextBox1.Text = TextBox1.Text.Replace(vbLf, vbNullChar)
 
             TextBox1.Text = TextBox1.Text.Substring(0, TextBox1.Text.Length - 1)
 
@@ -54,10 +46,7 @@ Public Class TextBoxDate
 
 
         If TextBox1.Text.Length >= 3 Then
-            x = CStr(ControlChars.NullChar)
-            y = CStr(ControlChars.Lf)
-
-            TextBox1.Text = TextBox1.Text.Replace(y, x)
+            TextBox1.Text = TextBox1.Text.Replace(vbLf, vbNullChar)
 
             ' Puts a space after the second digit, e.g. "123" becomes "12 3".
             If TextBox1.Text.Length = 3 AndAlso TextBox1.Text.Chars(2) <> " " Then

@@ -215,20 +215,18 @@ Public Class CaxsPartq
         ' cursor, converted to grid coordinates.
         If e.RowIndex > -1 And e.Button = MouseButtons.Right Then
             DataGridView2.Rows(e.RowIndex).Selected = True
-            Dim p As New Point
-            p = DataGridView2.PointToClient(MousePosition)
+            Dim p As Point = DataGridView2.PointToClient(MousePosition)
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
             ContextMenuStrip1.Show(DataGridView2, p.X, p.Y)
         End If
     End Sub
 
     Private Sub DelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelToolStripMenuItem.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim msDataGridView1 As System.Windows.Forms.DataGridView = DataGridView2
         ' The menu's top-left corner is where it was opened, so a hit test there finds the clicked
         ' cell. A click outside any cell exits.
         Dim cms As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim cp As Point = msDataGridView1.PointToClient(cms)
-        Dim ht As DataGridView.HitTestInfo = msDataGridView1.HitTest(cp.X, cp.Y)
+        Dim cp As Point = DataGridView2.PointToClient(cms)
+        Dim ht As DataGridView.HitTestInfo = DataGridView2.HitTest(cp.X, cp.Y)
         If ht.ColumnIndex < 0 OrElse ht.RowIndex < 0 Then
             Exit Sub
         End If
@@ -274,11 +272,9 @@ Public Class CaxsPartq
     End Sub
 
     Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim msDataGridView1 As System.Windows.Forms.DataGridView = DataGridView2
         Dim cms As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim cp As Point = msDataGridView1.PointToClient(cms)
-        Dim ht As DataGridView.HitTestInfo = msDataGridView1.HitTest(cp.X, cp.Y)
+        Dim cp As Point = DataGridView2.PointToClient(cms)
+        Dim ht As DataGridView.HitTestInfo = DataGridView2.HitTest(cp.X, cp.Y)
         If ht.ColumnIndex < 0 OrElse ht.RowIndex < 0 Then
             Exit Sub
         End If

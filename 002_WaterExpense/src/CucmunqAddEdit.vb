@@ -50,7 +50,6 @@ Public Class CucmunqAddEdit
 
     Public Sub CuycTurBazayic(ByVal pID As Long)
         Zroyakan()
-        Dim picture As Image = Nothing
         Dim strSQL As String = "SELECT ID, FirstName, LastName, MiddleName, Address, Apartment FROM WaterUsers" & _
                          " WHERE (ID=@ID) AND (Օperate=0);"
         Dim command As New OleDb.OleDbCommand(strSQL)
@@ -177,7 +176,7 @@ Public Class CucmunqAddEdit
         Dim strVeradar As String
         Dim Amsativ As String
 
-        Dim ClassDate As New Water_Expense.ClassDataUtil
+        Dim DataUtil As New Water_Expense.ClassDataUtil
 
         '#####-----------  Uystakan Amsva Anelu hamar
         pmyContol(pHertakan).pNerka = AmsvaCucmunq(pJrachapID)
@@ -187,18 +186,18 @@ Public Class CucmunqAddEdit
         ' saving rejects decreases, the largest is also the latest. Amsativ is built month first
         ' for the # literal.
         strVeradar = "SELECT MAX(Cucmunq) as verji FROM Cucmunqner Where WaterMeterID = " & pJrachapID & " And (Amsativ < #" & Amsativ & "#)"
-        Dim myC As String = ClassDate.VeradarcruArgeqn(strVeradar, "verji")
+        Dim myC As String = DataUtil.VeradarcruArgeqn(strVeradar, "verji")
 
         ' With no earlier reading, the meter's own Pointer value is the starting point.
         If Val(myC) = 0 Then
             strVeradar = "SELECT Pointer FROM WaterMeter Where ID = " & pJrachapID & ";"
-            myC = ClassDate.VeradarcruArgeqn(strVeradar, "Pointer")
+            myC = DataUtil.VeradarcruArgeqn(strVeradar, "Pointer")
         End If
         pmyContol(pHertakan).pNaxqin = Val(myC)
 
         '#####----------- Hajord Executel
         strVeradar = "SELECT MIN(Cucmunq) as verji FROM Cucmunqner Where  WaterMeterID = " & pJrachapID & " And (Amsativ >= #" & Water_Expense.Module_Himnakan.HajordAmsva1(DateTimePicker1.Text) & "#);"
-        myC = ClassDate.VeradarcruArgeqn(strVeradar, "verji")
+        myC = DataUtil.VeradarcruArgeqn(strVeradar, "verji")
         pmyContol(pHertakan).pHajord = Val(myC)
     End Sub
 
@@ -208,9 +207,9 @@ Public Class CucmunqAddEdit
     Private Function AmsvaCucmunq(ByVal pJrachapID As Long) As Long
         Dim myMonth As String = Month(DateTimePicker1.Text)
         Dim myRez As String
-        Dim myClassDate As New Water_Expense.ClassDataUtil
+        Dim myDataUtil As New Water_Expense.ClassDataUtil
         Dim myStr As String = "SELECT Cucmunq FROM Cucmunqner Where WaterMeterID = " & pJrachapID & " And  MONTH(Amsativ) = " & myMonth & " AND YEAR(Amsativ) = " & Year(DateTimePicker1.Text) & ";"
-        myRez = myClassDate.VeradarcruArgeqn(myStr, "Cucmunq")
+        myRez = myDataUtil.VeradarcruArgeqn(myStr, "Cucmunq")
         AmsvaCucmunq = Val(myRez)
     End Function
 

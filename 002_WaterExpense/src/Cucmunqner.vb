@@ -261,22 +261,20 @@ Public Class Cucmunqner
     Private Sub DataGridView2_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView2.CellMouseUp
         If e.RowIndex > -1 And e.Button = System.Windows.Forms.MouseButtons.Right Then
             DataGridView2.Rows(e.RowIndex).Selected = True
-            ' Despite its name, this point is in grid client coordinates, which Show expects.
-            Dim screenPoint = DataGridView2.PointToClient(MousePosition)
-            ContextMenuStrip1.Show(DataGridView2, screenPoint.X, screenPoint.Y)
+            Dim clientPoint = DataGridView2.PointToClient(MousePosition)
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
+            ContextMenuStrip1.Show(DataGridView2, clientPoint.X, clientPoint.Y)
         End If
 
     End Sub
 
     Private Sub DelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DelToolStripMenuItem.Click
         Dim Rez As Int32
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim datgr As DataGridView = DataGridView2
         ' The menu's top-left corner stands in for the click point. When that point is not over a
         ' cell, nothing is deleted.
         Dim pozicia As Point = New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim res As Point = datgr.PointToClient(pozicia)
-        Dim hti As DataGridView.HitTestInfo = datgr.HitTest(res.X, res.Y)
+        Dim res As Point = DataGridView2.PointToClient(pozicia)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(res.X, res.Y)
         If Not (hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0) Then
             ' Mkrcoxakanum
             Exit Sub
@@ -287,12 +285,11 @@ Public Class Cucmunqner
         Forma.ShowDialog()
         ' Jnselu vacharq
         If popAyoVoch = True Then
-            Dim pJrach As Int64 = 0
-            Dim pJrachAmis As Date
+            Dim pJrogtagorcox As Int64 = 0
+            Dim pJrogtagorcoxAmis As Date
             For i As Int64 = 0 To DataGridView2.RowCount - 1
                 If DataGridView2.Rows(i).Selected = True Then
                     Dim pAmsativ As Date = DataGridView2.Rows(i).Cells.Item(5).Value
-                    Dim pWaterUsersID = DataGridView2.Rows(i).Cells.Item(0).Value
                     ' Removes the readings of every meter of the subscriber on that date, not only
                     ' the clicked row's reading, and whatever the meter's Օperate flag.
                     Dim barev As String = "DELETE FROM [Cucmunqner]  WHERE Amsativ = #" & Format(pAmsativ, "MM\/dd\/yyyy") & "#" & _
@@ -305,21 +302,21 @@ Public Class Cucmunqner
                         ' Rows come back ordered by Amsativ, then WaterUsers.ID. So one
                         ' subscriber's meters on one date sit together and trigger one
                         ' recalculation; each other date of the subscriber triggers its own.
-                        If pJrach <> Val(DataGridView2.Rows(i).Cells.Item(1).Value) Or pJrachAmis <> pAmsativ Then
-                            pJrach = Val(DataGridView2.Rows(i).Cells.Item(1).Value)
-                            pJrachAmis = pAmsativ
+                        If pJrogtagorcox <> Val(DataGridView2.Rows(i).Cells.Item(1).Value) Or pJrogtagorcoxAmis <> pAmsativ Then
+                            pJrogtagorcox = Val(DataGridView2.Rows(i).Cells.Item(1).Value)
+                            pJrogtagorcoxAmis = pAmsativ
                             ' LracruArgeqnern must run first, because KatariPopoxutyun reads the
                             ' array it fills.
-                            LracruArgeqnern(pJrach, pAmsativ)
-                            KatariPopoxutyun(pJrach, pAmsativ)
+                            LracruArgeqnern(pJrogtagorcox, pAmsativ)
+                            KatariPopoxutyun(pJrogtagorcox, pAmsativ)
                         End If
                     End If
 
                 End If 'DataGridView2.Rows(i).Selected = True
             Next i
             'pahum enk programman
-            If pJrach = 0 Then
-                ' pJrach is set by the first delete that removed readings, so it stays 0 only when
+            If pJrogtagorcox = 0 Then
+                ' pJrogtagorcox is set by the first delete that removed readings, so it stays 0 only when
                 ' none did (no row selected, or every delete failed). A second meter row of the same
                 ' subscriber and date removes nothing, its readings went with the first.
                 Dim FrmHaxord As New FormHaxordagrutyun()
@@ -367,16 +364,16 @@ Public Class Cucmunqner
     End Sub
 
     ''' <summary>
-    ''' pJrachapID is compared with WaterUserID here, and only meters with Օperate False are loaded.
+    ''' Only the subscriber's meters with Օperate False are loaded.
     ''' </summary>
-    Private Sub LracruArgeqnern(pJrachapID As Int64, pAmsativ As Date)
+    Private Sub LracruArgeqnern(pJrogtagorcoxID As Int64, pAmsativ As Date)
         Dim odbConnection As System.Data.OleDb.OleDbConnection
         Dim odbCommand As System.Data.OleDb.OleDbCommand
         Dim odbAdapter As System.Data.OleDb.OleDbDataAdapter
         Dim dt As DataTable
         Dim myQAPer As Int32
         ' Ստանում ենք ունեցվածքների ցուցակը
-        Dim mySQLam As String = "SELECT ID FROM WaterMeter WHERE (WaterUserID = " & pJrachapID & ") And (Օperate = False)  ORDER BY ID;"
+        Dim mySQLam As String = "SELECT ID FROM WaterMeter WHERE (WaterUserID = " & pJrogtagorcoxID & ") And (Օperate = False)  ORDER BY ID;"
 
         odbConnection = New System.Data.OleDb.OleDbConnection(connectionString)
         odbCommand = New System.Data.OleDb.OleDbCommand(mySQLam, odbConnection)
@@ -411,7 +408,7 @@ Public Class Cucmunqner
     ''' Always deletes the subscriber's Debts row on pAmsativ. When total consumption is positive,
     ''' it writes that consumption and its charge into the Debts row on the next reading date.
     ''' </summary>
-    Private Sub KatariPopoxutyun(pJrachapID As Int64, pAmsativ As Date)
+    Private Sub KatariPopoxutyun(pJrogtagorcoxID As Int64, pAmsativ As Date)
         Dim pMax As Integer = UBound(pmyContol)
         Dim VorojichCount As New ClassDataUtil()
         Dim prez As String = ""
@@ -422,8 +419,6 @@ Public Class Cucmunqner
 
 
         Dim pHashv As Double = 0
-        Dim Vcharel As Double = 0
-        Dim foundAmis As Boolean = False
 
 
         ' Meters without a later reading add nothing. For example, previous 120 and next 135 add
@@ -436,12 +431,12 @@ Public Class Cucmunqner
 
         '-------------------------------------------------------------------
         '=====Jnjum enk vors unexel tvyalneri hashvarkman darcadaty=========
-        VorojichCount.AddEditDell_Item("DELETE FROM [Debts]  WHERE WaterUserID = " & pJrachapID & " AND Amsativ = #" & Format(pAmsativ, "MM\/dd\/yyyy") & "#;")
+        VorojichCount.AddEditDell_Item("DELETE FROM [Debts]  WHERE WaterUserID = " & pJrogtagorcoxID & " AND Amsativ = #" & Format(pAmsativ, "MM\/dd\/yyyy") & "#;")
         '-------------------------------------------------------------------
 
         If pHashv > 0 Then
             'Haredir amsativ haredir ev patmvel
-            prez = "SELECT MIN(Amsativ) as verji FROM Cucmunqner Where  WaterMeterID IN (Select ID From WaterMeter Where WaterUserID = " & pJrachapID & ") And (Amsativ >= #" & HajordAmsva1(pAmsativ) & "#);"
+            prez = "SELECT MIN(Amsativ) as verji FROM Cucmunqner Where  WaterMeterID IN (Select ID From WaterMeter Where WaterUserID = " & pJrogtagorcoxID & ") And (Amsativ >= #" & HajordAmsva1(pAmsativ) & "#);"
             pHajordy = VorojichCount.VeradarcruArgeqn(prez, "verji")
 
             If Trim(pHajordy) <> "" Then
@@ -451,7 +446,7 @@ Public Class Cucmunqner
                 pHAWelacik = pHashv * pAmsovGin  'grumy tasnorden amis amov chenq poxi
 
                 ' This is an UPDATE only, so with no Debts row on that date nothing is written.
-                VorojichCount.AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & pHashv.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", [money] = " & pHAWelacik.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE WaterUserID = " & pJrachapID & " And (Amsativ = #" & Format(pHAnc, "MM\/dd\/yyyy") & "#)")
+                VorojichCount.AddEditDell_Item("UPDATE [Debts] SET [WaterExpense] = " & pHashv.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", [money] = " & pHAWelacik.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE WaterUserID = " & pJrogtagorcoxID & " And (Amsativ = #" & Format(pHAnc, "MM\/dd\/yyyy") & "#)")
             End If
         End If
     End Sub

@@ -38,53 +38,53 @@ Public Class Jrogtagorcox
             .Visible = True
         End With
         DataGridView2.Columns.Add(NumbersColumn)
-        Dim SetColumn As New DataGridViewTextBoxColumn
-        With SetColumn
+        Dim AzganunColumn As New DataGridViewTextBoxColumn
+        With AzganunColumn
             .DataPropertyName = "LastName"
             .HeaderText = "Ազգանուն"
             .Name = "LastName"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 110
         End With
-        DataGridView2.Columns.Add(SetColumn)
-        Dim GinColumn As New DataGridViewTextBoxColumn
-        With GinColumn
+        DataGridView2.Columns.Add(AzganunColumn)
+        Dim AnunColumn As New DataGridViewTextBoxColumn
+        With AnunColumn
             .DataPropertyName = "FirstName"
             .HeaderText = "Անուն"
             .Name = "FirstName"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 110
         End With
-        DataGridView2.Columns.Add(GinColumn)
+        DataGridView2.Columns.Add(AnunColumn)
 
-        Dim ZnakColumn As New DataGridViewTextBoxColumn
-        With ZnakColumn
+        Dim HayranunColumn As New DataGridViewTextBoxColumn
+        With HayranunColumn
             .DataPropertyName = "MiddleName"
             .HeaderText = "Հայրանուն"
             .Name = "MiddleName"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 110
         End With
-        DataGridView2.Columns.Add(ZnakColumn)
-        Dim MechColumn As New DataGridViewTextBoxColumn
-        With MechColumn
+        DataGridView2.Columns.Add(HayranunColumn)
+        Dim HasceColumn As New DataGridViewTextBoxColumn
+        With HasceColumn
             .DataPropertyName = "Address"
             .HeaderText = "Հասցե"
             .Name = "Address"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 200
         End With
-        DataGridView2.Columns.Add(MechColumn)
+        DataGridView2.Columns.Add(HasceColumn)
 
-        Dim ArtColumn As New DataGridViewTextBoxColumn
-        With ArtColumn
+        Dim BnakaranColumn As New DataGridViewTextBoxColumn
+        With BnakaranColumn
             .DataPropertyName = "Apartment"
             .HeaderText = "Բնակարան"
             .Name = "Apartment"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 80
         End With
-        DataGridView2.Columns.Add(ArtColumn)
+        DataGridView2.Columns.Add(BnakaranColumn)
 
         Dim nskOmitaqColumn As New DataGridViewTextBoxColumn
         With nskOmitaqColumn
@@ -95,15 +95,15 @@ Public Class Jrogtagorcox
         End With
         DataGridView2.Columns.Add(nskOmitaqColumn)
 
-        Dim FalColumn As New DataGridViewTextBoxColumn
-        With FalColumn
+        Dim HeraxosColumn As New DataGridViewTextBoxColumn
+        With HeraxosColumn
             .DataPropertyName = "Phone"
             .HeaderText = "Հեռախոս"
             .Name = "Phone"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 70
         End With
-        DataGridView2.Columns.Add(FalColumn)
+        DataGridView2.Columns.Add(HeraxosColumn)
         Dim PaymanagriHamarColumn As New DataGridViewTextBoxColumn
         With PaymanagriHamarColumn
             .DataPropertyName = "PaymanagriHamr"
@@ -114,15 +114,15 @@ Public Class Jrogtagorcox
         End With
         DataGridView2.Columns.Add(PaymanagriHamarColumn)
 
-        Dim Date_setColumn As New DataGridViewTextBoxColumn
-        With Date_setColumn
+        Dim GrancumColumn As New DataGridViewTextBoxColumn
+        With GrancumColumn
             .DataPropertyName = "RegistrationDate"
             .HeaderText = "Գրանցման ամսաթիվ"
             .Name = "RegistrationDate"
             .SortMode = DataGridViewColumnSortMode.Automatic
             .Width = 100
         End With
-        DataGridView2.Columns.Add(Date_setColumn)
+        DataGridView2.Columns.Add(GrancumColumn)
 
         Dim pDG_SQL As String = "SELECT ID, FirstName, LastName, MiddleName, Address, Apartment, RegistrationDate, Phone, PaymanagriHamr  FROM WaterUsers " & _
                 " WHERE (Օperate = False) " & _
@@ -219,13 +219,11 @@ Public Class Jrogtagorcox
     End Sub
     'Պատճենահանել Խմբագրել ջնջել և ցուցադրել տարբերակը գրիդի երկու ստորին սյունակների տարածքում
     Private Sub EditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         ' The menu is opened at the mouse position, so its top-left corner, converted to grid
         ' coordinates, hits the cell that was right-clicked.
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             ' Cells(1) is the ID column. Column 0 holds the expand image.
             UsersAddEdit.pXmbagrum = Val(DataGridView2.Rows(hti.RowIndex).Cells(1).Value)
@@ -237,11 +235,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub DelToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DelToolStripMenuItem.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             Dim FormAyoVoch As New FormAyoVoch
             FormAyoVoch.Lab_MMS.Text = "Ցանկանում ե՞ք հեռացնել տվյալը"
@@ -287,11 +283,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             UsersAddEdit.pXmbagrum = Val(DataGridView2.Rows(hti.RowIndex).Cells(1).Value)
             UsersAddEdit.pZapros = pZapros
@@ -310,6 +304,7 @@ Public Class Jrogtagorcox
                 ' include it. Return keeps a right-click from toggling expansion.
                 DataGridView2.Rows(e.RowIndex).Selected = True
                 Dim MousePoint As Point = DataGridView2.PointToClient(MousePosition)
+                ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
                 ContextMenuStrip1.Show(DataGridView2, MousePoint.X, MousePoint.Y)
                 Return
             End If
@@ -322,7 +317,7 @@ Public Class Jrogtagorcox
                 ' A fresh cell's Value is Nothing, which VB's = treats as equal to "", so a row
                 ' never touched counts as collapsed.
                 If TextCell1.Value = "" Then
-                    TextCell1.Value = "1" ' TextCell To check whether the the row is already expaned or not
+                    TextCell1.Value = "1" ' Marks the row as expanded
                     pBacRowId = e.RowIndex
                     Dim TextCell2 As DataGridViewTextBoxCell = DataGridView2.Rows(e.RowIndex).Cells(1)
                     ChildGridEreva(DataGridView1, TextCell2.Value)
@@ -557,11 +552,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuJrCucmunq_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJrCucmunq.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             Cucmunqner.MdiParent = Water_Expense.FormMain
             Cucmunqner.Show()
@@ -573,11 +566,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuJrCaxsPartq_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJrCaxsPartq.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             CaxsPartq.MdiParent = Water_Expense.FormMain
             CaxsPartq.Show()
@@ -586,11 +577,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuVcharumner_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVcharumner.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             Vcharumner.MdiParent = Water_Expense.FormMain
             Vcharumner.Show()
@@ -599,11 +588,9 @@ Public Class Jrogtagorcox
         End If
     End Sub
     Private Sub mnuJrPartqGer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuJrPartqGer.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim DGV As DataGridView = DataGridView2
         Dim MyMousePoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim dgvPoint As Point = DGV.PointToClient(MyMousePoint)
-        Dim hti As DataGridView.HitTestInfo = DGV.HitTest(dgvPoint.X, dgvPoint.Y)
+        Dim dgvPoint As Point = DataGridView2.PointToClient(MyMousePoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(dgvPoint.X, dgvPoint.Y)
         If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 Then
             ReportsPartker.MdiParent = Water_Expense.FormMain
             ReportsPartker.Show()

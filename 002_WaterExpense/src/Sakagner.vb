@@ -175,11 +175,9 @@ Public Class Sakagner
 
         ' The menu opens at the cursor, so its top-left corner, turned into grid coordinates,
         ' finds the cell that was right-clicked. Clicks outside a cell do nothing.
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim pDGV As DataGridView = DataGridView2
-        Dim pPoint As Point = pDGV.PointToClient(New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top))
+        Dim pPoint As Point = DataGridView2.PointToClient(New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top))
 
-        Dim info As DataGridView.HitTestInfo = pDGV.HitTest(pPoint.X, pPoint.Y)
+        Dim info As DataGridView.HitTestInfo = DataGridView2.HitTest(pPoint.X, pPoint.Y)
         If info.ColumnIndex < 0 OrElse info.RowIndex < 0 Then
             Exit Sub
         End If
@@ -214,6 +212,7 @@ Public Class Sakagner
             ' Selecting the row here is what lets the delete loop find it.
             DataGridView2.Rows(e.RowIndex).Selected = True
             Dim pPoint As Point = DataGridView2.PointToClient(Control.MousePosition)
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
             ContextMenuStrip1.Show(DataGridView2, pPoint.X, pPoint.Y)
         End If
 
@@ -221,11 +220,9 @@ Public Class Sakagner
 
     Private Sub DelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelToolStripMenuItem.Click
 
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim pDGV As DataGridView = DataGridView2
-        Dim pPoint As Point = pDGV.PointToClient(New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top))
+        Dim pPoint As Point = DataGridView2.PointToClient(New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top))
 
-        Dim info As DataGridView.HitTestInfo = pDGV.HitTest(pPoint.X, pPoint.Y)
+        Dim info As DataGridView.HitTestInfo = DataGridView2.HitTest(pPoint.X, pPoint.Y)
         If info.ColumnIndex < 0 OrElse info.RowIndex < 0 Then
             Exit Sub
         End If

@@ -65,7 +65,7 @@ Public Class UsersAddEdit
             End While
             Murabax.Close()
         Catch ex As System.Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         Finally
             dbConnection.Close()
             dbConnection.Dispose()

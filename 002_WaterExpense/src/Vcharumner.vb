@@ -198,6 +198,7 @@ Public Class Vcharumner
         If (e.RowIndex > -1) And e.Button = Windows.Forms.MouseButtons.Right Then
             Me.DataGridView2.Rows(e.RowIndex).Selected = True
             Dim Mouse As Point = Me.DataGridView2.PointToClient(MousePosition)
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
             ContextMenuStrip1.Show(Me.DataGridView2, Mouse.X, Mouse.Y)
         End If
     End Sub
@@ -206,11 +207,9 @@ Public Class Vcharumner
 
         ' The menu's top-left corner, converted to grid coordinates, is taken as the clicked
         ' point. Nothing happens unless it lands on a data cell.
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim tDG As DataGridView = DataGridView2
         Dim tMPoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim pPoint = tDG.PointToClient(tMPoint)
-        Dim hti As DataGridView.HitTestInfo = tDG.HitTest(pPoint.X, pPoint.Y)
+        Dim pPoint = DataGridView2.PointToClient(tMPoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(pPoint.X, pPoint.Y)
 
         Select Case hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0
             Case False
@@ -262,11 +261,9 @@ Public Class Vcharumner
     End Sub
 
     Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
-        ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty; the menu opens only over DataGridView2.
-        Dim tDG As DataGridView = DataGridView2
         Dim tMPoint As New Point(ContextMenuStrip1.Left, ContextMenuStrip1.Top)
-        Dim pPoint = tDG.PointToClient(tMPoint)
-        Dim hti As DataGridView.HitTestInfo = tDG.HitTest(pPoint.X, pPoint.Y)
+        Dim pPoint = DataGridView2.PointToClient(tMPoint)
+        Dim hti As DataGridView.HitTestInfo = DataGridView2.HitTest(pPoint.X, pPoint.Y)
         Select Case hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0
             Case False
 

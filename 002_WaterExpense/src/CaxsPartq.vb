@@ -112,7 +112,6 @@ Public Class CaxsPartq
     Private Function Populate(ByVal sqlCommand As String) As DataTable
         Dim da As OleDbDataAdapter
         Dim dt As DataTable
-        Dim sql As String
         Dim connection As OleDbConnection
         Dim command As OleDbCommand
 
@@ -121,8 +120,7 @@ Public Class CaxsPartq
         connection.Open()
 
         ' Define the SQL command.
-        sql = sqlCommand
-        command = New OleDbCommand(sql, connection)
+        command = New OleDbCommand(sqlCommand, connection)
 
         ' Create the data adapter and fill the table.
         da = New OleDbDataAdapter
@@ -148,7 +146,7 @@ Public Class CaxsPartq
         DataGridErevaTvyal(SQL)
         ' The row is reselected only when rows were loaded and pSelectTox is positive.
         If DataGridView2.RowCount > 0 And pSelectTox > 0 Then
-            NshiGridiToxn((DataGridView2), pSelectTox, 0)
+            NshiGridiToxn(DataGridView2, pSelectTox, 0)
         End If
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -235,14 +233,13 @@ Public Class CaxsPartq
         ms.ShowDialog()
         If popAyoVoch Then
             Dim i As Long
-            Dim cellValue, Zapros1, Zapros2 As String
+            Dim Zapros1, Zapros2 As String
             Dim celVox As Object
             Dim Arajinkatarva As Integer
             ' Every selected row is deleted, not only the one under the menu. The loop stops at
             ' the first delete that affects no row, and earlier deletes stay done.
             For i = 0 To DataGridView2.RowCount - 1
                 If DataGridView2.Rows(i).Selected Then
-                    cellValue = DataGridView2.Rows(i).Cells(0).Value
                     celVox = DataGridView2.Rows(i).Cells(0).Value
                     ' The ID is taken straight from the hidden CaxsId cell of the row.
                     Zapros1 = "DELETE FROM [Debts] " & " WHERE ID = " & celVox.ToString & "; "
@@ -399,7 +396,7 @@ Public Class CaxsPartq
         BacGC_Arjeq = Button_Arjeq.Parent.Controls.Item(6)
         SQL_Arjeq = Button_Arjeq.Parent.Controls.Item(10)
         Dim GorcBacGC As ComboBox = Button_Arjeq.Parent.Controls.Item(4)
-        Dim RadOutOr As RadioButton = Button_Arjeq.Parent.Controls.Item(9).Controls.Item(1)
+        Dim RadAnd As RadioButton = Button_Arjeq.Parent.Controls.Item(9).Controls.Item(1)
         Dim GorcDt As DateTimePicker = Button_Arjeq.Parent.Controls.Item(5)
         ' A condition needs both a field and an operator; without either nothing is added.
         If SQL_Arjeq.SelectedItem Is Nothing Or BacGC_Arjeq.SelectedItem Is Nothing Then Exit Sub
@@ -484,7 +481,7 @@ Public Class CaxsPartq
             Dim MyCucakElement_AndOR As ImClacner.MyCucakEl
             Dim AndOR, AndOR_lab As String
             ' The second control inside container 9 chooses And; otherwise Or is used.
-            If RadOutOr.Checked Then
+            If RadAnd.Checked Then
                 AndOR = "And"
                 AndOR_lab = "և"
             Else

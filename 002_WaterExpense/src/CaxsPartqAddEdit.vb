@@ -6,7 +6,6 @@ Imports System.Data.OleDb
 Public Class CaxsPartqAddEdit
     Public pZapros As String
     Public pXmbagrum, pID_PX As Long ' խմբագրելու րետ խմբի ID-ն է
-    Private pmyContol() As ImClacner.Cucmungner
     Public pCopy As Boolean
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -77,7 +76,6 @@ Public Class CaxsPartqAddEdit
             Exit Sub
         End If
 
-        Dim Insert As Boolean
         Dim myConnection As New OleDbConnection
 
         myConnection.ConnectionString = connectionString
@@ -86,7 +84,6 @@ Public Class CaxsPartqAddEdit
         ' A copy also inserts a new row, even when pXmbagrum holds the ID of the record it was
         ' opened from.
         If pXmbagrum = 0 Or pCopy = True Then
-            Insert = True
             myCommand.CommandText = "INSERT INTO [Debts] ([WaterUserID], [WaterExpense], [money], [Amsativ]) VALUES (@WaterUserID, @WaterExpense, @money, @Amsativ);"
         Else
             myCommand.CommandText = "UPDATE [Debts] SET [WaterUserID]=@WaterUserID, [WaterExpense]=@WaterExpense, [money]=@money, [Amsativ]=@Amsativ WHERE ID = " & pXmbagrum & ";"
@@ -98,7 +95,7 @@ Public Class CaxsPartqAddEdit
         ' OLE DB matches parameters by position, not by name, so they must be added in the same
         ' order as the placeholders in both the INSERT and the UPDATE text.
         Dim parameter0 As New OleDbParameter("@WaterUserID", OleDbType.Integer, 8)
-        parameter0.Value = txtHamar.Text.ToString
+        parameter0.Value = txtHamar.Text
         myCommand.Parameters.Add(parameter0)
 
         Dim parameter01 As New OleDbParameter("@WaterExpense", OleDbType.Double)
@@ -114,13 +111,13 @@ Public Class CaxsPartqAddEdit
         myCommand.Parameters.Add(parameterTIVY)
 
         'Check the number of affected rows and report
-        Dim rowsaffectd As Integer
+        Dim rowsAffected As Integer
         Try
             myConnection.Open()
-            rowsaffectd = myCommand.ExecuteNonQuery()
+            rowsAffected = myCommand.ExecuteNonQuery()
         Catch ex As Exception
             ' -1 marks a failed save, so the list is not refreshed and the dialog stays open.
-            rowsaffectd = -1
+            rowsAffected = -1
             MsgBox(ex.Message)
         Finally
             If Not (myConnection Is Nothing) Then
@@ -128,7 +125,7 @@ Public Class CaxsPartqAddEdit
             End If
         End Try
 
-        If rowsaffectd > 0 Then
+        If rowsAffected > 0 Then
             ' After a new entry the boxes are cleared and the dialog stays open for the next one.
             ' After an edit or copy, the list is refreshed with pSelectTox set to pXmbagrum, and
             ' the dialog closes.
@@ -147,7 +144,6 @@ Public Class CaxsPartqAddEdit
     End Sub
 
     Public Sub CuycTurBazayic(ByVal pID As Long)
-        Dim dbImage As Image = Nothing
         Dim SqlSelect As String = "select * From Debts where ID=@ID"
         Dim dbCommand As New OleDb.OleDbCommand(SqlSelect)
         dbCommand.Parameters.Add("@ID", OleDb.OleDbType.Integer).Value = CInt(pID)
@@ -167,9 +163,7 @@ Public Class CaxsPartqAddEdit
             Murabax.Close()
 
         Catch ex As System.Exception
-            Dim s As String
-            s = ex.Message.ToString
-            MsgBox(s)
+            MsgBox(ex.Message)
         Finally
             dbConnection.Close()
             dbConnection.Dispose()

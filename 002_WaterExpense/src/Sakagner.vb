@@ -95,7 +95,7 @@ Public Class Sakagner
         ' and returns a datatable of the results
 
         Dim MyConn As OleDbConnection
-        Dim MyCommand As OleDbDataAdapter
+        Dim MyAdapter As OleDbDataAdapter
 
 
         ' create and open the connection object
@@ -107,8 +107,8 @@ Public Class Sakagner
         sqlCommand, MyConn)
 
         ' the data adapter will run our command and fill the datatable
-        MyCommand = New OleDbDataAdapter()
-        MyCommand.SelectCommand = command
+        MyAdapter = New OleDbDataAdapter()
+        MyAdapter.SelectCommand = command
 
         ' create the datatable
         Dim dataTable As DataTable = New DataTable()
@@ -117,7 +117,7 @@ Public Class Sakagner
 
         ' fill the datatable
         Try
-            MyCommand.Fill(dataTable)
+            MyAdapter.Fill(dataTable)
         Finally
             MyConn.Close()
         End Try
@@ -229,7 +229,6 @@ Public Class Sakagner
 
         Dim FormAyo As New FormAyoVoch
         Dim q As Long
-        Dim pStr As String
         Dim pTeced As Object
         Dim pErkar As String
         Dim pLiakat As Integer
@@ -241,7 +240,6 @@ Public Class Sakagner
             ' failure, and rows already deleted stay deleted without a grid reload.
             For q = 0 To DataGridView2.RowCount - 1
                 If DataGridView2.Rows(q).Selected = True Then
-                    pStr = DataGridView2.Rows(q).Cells(0).Value
                     pTeced = DataGridView2.Rows(q).Cells(0).Value
                     pErkar = "DELETE FROM [Tariff] " & _
                                  " WHERE ID = " & pTeced.ToString & "; "

@@ -30,7 +30,6 @@ Public Class SakagnerAddEdit
     End Sub
     'Տվյալների բազայի մեջ տվյալների կարդացման օպերատոր
     Public Sub CuycTurBazayic(ByVal pID As Long)
-        Dim tmpImage As System.Drawing.Image = Nothing
         Dim sql As String, cmd As OleDb.OleDbCommand, con As OleDb.OleDbConnection
         sql = "select * From Tariff where ID=@ID"
         cmd = New OleDb.OleDbCommand(sql)
@@ -57,7 +56,7 @@ Public Class SakagnerAddEdit
 
         Catch ex As Exception
             'Բաց թողնված կապի սխալի դեպքում սխալի մասին հաղորդագրության ստեցումը 
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         Finally
             'կապի փակումը տվյալների բազայի
             con.Close()
@@ -74,7 +73,6 @@ Public Class SakagnerAddEdit
             Exit Sub
         End If
 
-        Dim Add_New_Record As Boolean = False
         Dim objConn As OleDb.OleDbConnection
         objConn = New OleDb.OleDbConnection
         objConn.ConnectionString = connectionString
@@ -83,7 +81,6 @@ Public Class SakagnerAddEdit
         objCommand = New OleDb.OleDbCommand
 
         If pXmbagrum = 0 Then
-            Add_New_Record = True
             objCommand.CommandText = "INSERT INTO [Tariff] ([Gumar], [Amsativ]) VALUES (@Gumar, @Amsativ);"
         Else
             objCommand.CommandText = "UPDATE [Tariff] SET [Gumar]=@Gumar, [Amsativ]=@Amsativ WHERE ID = " & pXmbagrum & ";"

@@ -125,10 +125,10 @@ Public Class UsersAddEdit
         myCommand.Parameters.Add("@PaymanagriHamr", OleDbType.VarWChar).Value = Trim(txtPaymanagir.Text)
         If Not Insert Then myCommand.Parameters.Add("@ID", OleDbType.Integer).Value = CInt(pID)
 
-        Dim rowsaffectd As Integer
+        Dim rowsAffected As Integer
         Try
             myConnection.Open()
-            rowsaffectd = myCommand.ExecuteNonQuery()
+            rowsAffected = myCommand.ExecuteNonQuery()
             If Insert Then
                 ' Jet returns the last identity per connection, so the new ID is read on the
                 ' insert's own connection.
@@ -169,7 +169,7 @@ Public Class UsersAddEdit
             End If
         Catch ex As Exception
             ' -1 marks a failed save, so the list is not refreshed and the dialog stays open.
-            rowsaffectd = -1
+            rowsAffected = -1
             MsgBox(ex.Message)
         Finally
             If Not (myConnection Is Nothing) Then
@@ -177,7 +177,7 @@ Public Class UsersAddEdit
             End If
         End Try
 
-        If rowsaffectd > 0 Then
+        If rowsAffected > 0 Then
             ' The list gets its filter back and selects the saved subscriber. After a new entry the
             ' boxes are cleared for the next one; after an edit or copy the dialog closes.
             Jrogtagorcox.pZapros = pZapros

@@ -137,14 +137,12 @@ Public Class Vcharumner
     End Sub
 
     Private Sub DataGridView2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
-        Dim strRows As Int64
 
         If e.RowIndex > -1 Then
             Dim ToNum As Object = DataGridView2.Rows(e.RowIndex).Cells(0).Value
             ' Val turns an empty or null cell into 0, which is the same pXmbagrum value used for
             ' adding.
-            strRows = Val(Convert.ToString(ToNum))
-            VcharumnerAddEdit.pXmbagrum = strRows
+            VcharumnerAddEdit.pXmbagrum = Val(Convert.ToString(ToNum))
             VcharumnerAddEdit.Button1.Text = "Խմբագրել"
             VcharumnerAddEdit.pZapros = pZapros
             VcharumnerAddEdit.ShowDialog()
@@ -222,7 +220,6 @@ Public Class Vcharumner
                 If popAyoVoch = True Then
                     Dim tMutq As Integer
                     Dim iScroll As Int64
-                    Dim tNameA As String
                     Dim ToNum As Object
                     ' Every selected row is deleted, not only the one under the menu, because
                     ' right-clicking adds its row to any existing selection. The loop stops at the
@@ -231,7 +228,6 @@ Public Class Vcharumner
                     For iScroll = 0 To DataGridView2.RowCount - 1
                         'Ջնջելու տողերը ստուգում ենք սկիզբ
                         If DataGridView2.Rows(iScroll).Selected = True Then
-                            tNameA = DataGridView2.Rows(iScroll).Cells(0).Value
                             ToNum = DataGridView2.Rows(iScroll).Cells(0).Value
                             Dim tStr As String = "DELETE FROM [Payments]  WHERE ID = " & ToNum.ToString & "; "
                             tMutq = MutqagriBazayum(tStr)
@@ -279,7 +275,7 @@ Public Class Vcharumner
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        Dim CBox As ImClacner.MyCucakEl
+        Dim tCucakEl As ImClacner.MyCucakEl
 
         ' The form is shown modeless as an MDI child, so filtering happens later through the
         ' handlers attached below to this new instance.
@@ -289,18 +285,18 @@ Public Class Vcharumner
 
         ' In each MyCucakEl the first argument is the column name that ends up in the WHERE
         ' clause, and the second is the caption shown.
-        CBox = New ImClacner.MyCucakEl("Amsativ", "Ամսաթիվ")
-        ElCaxsPartqFind.ComboBox1.Items.Add(CBox)
-        CBox = New ImClacner.MyCucakEl("LastName", "Ազգանուն")
-        ElCaxsPartqFind.ComboBox1.Items.Add(CBox)
-        CBox = New ImClacner.MyCucakEl("FirstName", "Անուն")
-        ElCaxsPartqFind.ComboBox1.Items.Add(CBox)
-        CBox = New ImClacner.MyCucakEl("MiddleName", "Հայրանուն")
-        ElCaxsPartqFind.ComboBox1.Items.Add(CBox)
-        CBox = New ImClacner.MyCucakEl("Address", "Հասցե")
-        ElCaxsPartqFind.ComboBox1.Items.Add(CBox)
-        CBox = New ImClacner.MyCucakEl("money", "Գումարի չափ")
-        ElCaxsPartqFind.ComboBox1.Items.Add(CBox)
+        tCucakEl = New ImClacner.MyCucakEl("Amsativ", "Ամսաթիվ")
+        ElCaxsPartqFind.ComboBox1.Items.Add(tCucakEl)
+        tCucakEl = New ImClacner.MyCucakEl("LastName", "Ազգանուն")
+        ElCaxsPartqFind.ComboBox1.Items.Add(tCucakEl)
+        tCucakEl = New ImClacner.MyCucakEl("FirstName", "Անուն")
+        ElCaxsPartqFind.ComboBox1.Items.Add(tCucakEl)
+        tCucakEl = New ImClacner.MyCucakEl("MiddleName", "Հայրանուն")
+        ElCaxsPartqFind.ComboBox1.Items.Add(tCucakEl)
+        tCucakEl = New ImClacner.MyCucakEl("Address", "Հասցե")
+        ElCaxsPartqFind.ComboBox1.Items.Add(tCucakEl)
+        tCucakEl = New ImClacner.MyCucakEl("money", "Գումարի չափ")
+        ElCaxsPartqFind.ComboBox1.Items.Add(tCucakEl)
         AddHandler ElCaxsPartqFind.ComboBox1.SelectedIndexChanged, AddressOf BacboxSelectedIndexChanged
         AddHandler ElCaxsPartqFind.ButtonFilter.Click, AddressOf HarcumFindClick
         AddHandler ElCaxsPartqFind.ButtonMutq.Click, AddressOf MutqagriTvyaln
@@ -473,7 +469,7 @@ Public Class Vcharumner
         If tListBox.Items.Count > 0 Then
             Dim tRab As String
             Dim tKam As String
-            Dim tBool As ImClacner.MyCucakEl
+            Dim tMiacum As ImClacner.MyCucakEl
             If tRadioButton.Checked = True Then
                 tRab = "And"
                 tKam = "և"
@@ -481,8 +477,8 @@ Public Class Vcharumner
                 tRab = "Or"
                 tKam = "Կամ"
             End If
-            tBool = New ImClacner.MyCucakEl(tRab, tKam)
-            tListBox.Items.Add(tBool)
+            tMiacum = New ImClacner.MyCucakEl(tRab, tKam)
+            tListBox.Items.Add(tMiacum)
         End If
 
         ' The first argument is the SQL fragment that HarcumFindClick joins, and the second is the

@@ -64,9 +64,7 @@ Public Class VcharumnerAddEdit
         Call Zroyakan()
         Dim util As ClassDataUtil
         util = New ClassDataUtil
-        Dim HamaroxGuyn As Image
         Dim QANAK As ImClacner.ClasQanakGumar
-        HamaroxGuyn = Nothing
         Dim vSql As String = "SELECT ID, FirstName, LastName, MiddleName, Address, Apartment FROM WaterUsers WHERE (ID=@ID) AND (Օperate=0);"
         Const ParameterID0 As String = "@ID"
         Dim myCommand As New OleDbCommand(vSql)
@@ -108,11 +106,11 @@ Public Class VcharumnerAddEdit
     End Sub
 
     Private Sub Button1ll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1ll.Click
-        Dim vMonitor As Water_Expense.UserID
-        vMonitor = New Water_Expense.UserID
+        Dim vUserID As Water_Expense.UserID
+        vUserID = New Water_Expense.UserID
         ' A mouse-down on any grid row of the picker selects that subscriber.
-        AddHandler vMonitor.DataGridView1.CellMouseDown, AddressOf Ogtagorcoxinshum
-        vMonitor.ShowDialog()
+        AddHandler vUserID.DataGridView1.CellMouseDown, AddressOf Ogtagorcoxinshum
+        vUserID.ShowDialog()
     End Sub
 
     Private Sub Ogtagorcoxinshum(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
@@ -163,7 +161,6 @@ Public Class VcharumnerAddEdit
             Exit Sub
         End If
 
-        Dim InsertStix As Boolean = False
         Dim myConnection As OleDbConnection
         Dim myCommand As OleDbCommand
         Dim rez As Integer
@@ -171,7 +168,6 @@ Public Class VcharumnerAddEdit
         myConnection.ConnectionString = connectionString
         myCommand = New OleDb.OleDbCommand()
         If pXmbagrum = 0 Then
-            InsertStix = True
             myCommand.CommandText = "INSERT INTO [Payments] ([WaterUserID], [money], [Amsativ]) VALUES (@WaterUserID, @money, @Amsativ);"
         Else
             myCommand.CommandText = "UPDATE [Payments] SET [WaterUserID]=@WaterUserID, [money]=@money, [Amsativ]=@Amsativ WHERE ID = " & pXmbagrum & ";"
@@ -183,7 +179,7 @@ Public Class VcharumnerAddEdit
         ' OLE DB matches parameters by position, not name, so the Add order must follow the
         ' placeholder order in both statements.
         Dim p1 As OleDb.OleDbParameter = New OleDb.OleDbParameter("@WaterUserID", OleDbType.Integer, 8)
-        p1.Value = Me.txtHamar.Text.ToString()
+        p1.Value = Me.txtHamar.Text
         myCommand.Parameters.Add(p1)
 
         Dim p2 As OleDb.OleDbParameter = New OleDb.OleDbParameter("@money", OleDbType.Double)

@@ -5,19 +5,19 @@ Public Class ReportCaxser
         DateTimePicker3.Value = Date.Today
 
         Dim ClDU As New ClassDataUtil
-        Dim murh, Criteria As String
-        Criteria = ClDU.VeradarcruArgeqn("Select Max(Amsativ) As Mecaguyn From Debts", "Mecaguyn")
-        If Trim(Criteria) <> "" Then
+        Dim murh, pMecAmsativ As String
+        pMecAmsativ = ClDU.VeradarcruArgeqn("Select Max(Amsativ) As Mecaguyn From Debts", "Mecaguyn")
+        If Trim(pMecAmsativ) <> "" Then
             ' Rebuilds the newest Debts date as the first of its month, held as text in the
             ' current culture and read back in it.
-            Criteria = DateSerial(Year(Criteria), Month(Criteria), 1)
-            DateTimePicker2.Value = Criteria
-            ' Criteria still holds the first of the month here, so the month and year are re-read
+            pMecAmsativ = DateSerial(Year(pMecAmsativ), Month(pMecAmsativ), 1)
+            DateTimePicker2.Value = pMecAmsativ
+            ' pMecAmsativ still holds the first of the month here, so the month and year are re-read
             ' from it. A 30-day month gives its 30th, making the range cover the whole month of
             ' the latest entry.
-            Dim opr As Integer = Date.DaysInMonth(Year(Criteria), Month(Criteria))
-            Criteria = DateSerial(Year(Criteria), Month(Criteria), opr)
-            DateTimePicker3.Value = Criteria
+            Dim opr As Integer = Date.DaysInMonth(Year(pMecAmsativ), Month(pMecAmsativ))
+            pMecAmsativ = DateSerial(Year(pMecAmsativ), Month(pMecAmsativ), opr)
+            DateTimePicker3.Value = pMecAmsativ
         Else
             Dim frm As New FormHaxordagrutyun
             frm.Lab_SMS.Text = "Տվյալները բացակայում են:"
@@ -192,12 +192,12 @@ Public Class ReportCaxser
         ' with no selected item, and errors from that case are skipped rather than raised.
         On Error Resume Next
         Dim bx As ImClacner.MyCucakEl = sender.SelectedItem
-        Dim but As ComboBox = CType(sender, ComboBox)
+        Dim cucak As ComboBox = CType(sender, ComboBox)
         ' Controls are found by position on the find form, so reordering its controls breaks this:
         ' 3 is the condition list, 4 the value box, 5 the date picker, 6 the operator, 9 the group
         ' holding the And radio, 10 the field list.
-        Dim Mutquyt As ComboBox = CType(but.Parent.Controls(4), ComboBox)
-        Dim tarvc As DateTimePicker = CType(but.Parent.Controls(5), DateTimePicker)
+        Dim Mutquyt As ComboBox = CType(cucak.Parent.Controls(4), ComboBox)
+        Dim tarvc As DateTimePicker = CType(cucak.Parent.Controls(5), DateTimePicker)
 
         Select Case bx.ID
             Case "Amsativ"
@@ -277,7 +277,7 @@ Public Class ReportCaxser
                 ' Month-first for the Access date literal. The label shows the date in the local
                 ' format instead.
                 HashvSid = HashvSid & " #" & Format(tarvc.Value, "MM\/dd\/yyyy") & "#"
-                SidLabel = SidLabel & " " & CType(tarvc.Value, Date)
+                SidLabel = SidLabel & " " & tarvc.Value
             Case "LastName"
                 HashvSid = HashvSid & " " & Harcuyt.SelectedItem.ToString()
                 If Harcuyt.Text = "LIKE" Then

@@ -2,7 +2,7 @@
 Partial Class ReportVcharumner
     Inherits System.Windows.Forms.Form
 
-    'Form-ը մաքրում է ժամանակացույցի կողմից տեղադրված ռեսուրսները
+    'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try

@@ -125,7 +125,7 @@ Public Class ReportVcharumner
         DataGridView2.Refresh()
         ' User row adding is turned off in the designer, so RowCount equals the number of fetched
         ' rows.
-        Label_Qanak.Text = "Քանակը: " & CStr(DataGridView2.RowCount)
+        Label_Qanak.Text = "Քանակը: " & DataGridView2.RowCount
     End Sub
 
     Private Function Populate(ByVal sqlCommand As String) As DataTable
@@ -213,7 +213,7 @@ Public Class ReportVcharumner
         oComponent = New ImClacner.MyCucakEl("money", "Գումարի չափ")
         CaxsPartqFind_T.ComboBox1.Items.Add(oComponent)
 
-        'Կանչում ԵՆՔ ProcedureBacboxSelectedIndexChanged, որն որոշում է որ դաշտերը ցույց տալ, պատահում է կախված է ցուցակից
+        'Կցում ենք BacboxSelectedIndexChanged-ը, որը որոշում է, թե որ դաշտերը ցույց տալ՝ կախված ընտրված դաշտից
         AddHandler CaxsPartqFind_T.ComboBox1.SelectedIndexChanged, AddressOf BacboxSelectedIndexChanged
 
         'Կանչում ԵՆՔ HarcumFindClick
@@ -227,7 +227,7 @@ Public Class ReportVcharumner
 
     End Sub
 
-    'Կախված առաջին կոմբո բոկսի պատահելիությունից որոշում է որ դաշտերը ցույց տալ, ստուգում է առաջին կոմբո բոկսի փոփոխությունը և որոշում է որը դաշտը ցույց տալ
+    'Կախված առաջին ցուցակում ընտրված դաշտից՝ որոշում է, թե որ դաշտերը ցույց տալ
     Private Sub BacboxSelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Errors are ignored here, for example when the selection is cleared to -1 after a
         ' condition is added and SelectedItem becomes Nothing.
@@ -236,10 +236,10 @@ Public Class ReportVcharumner
 
         Dim ayloComboBox As ComboBox = CType(sender, ComboBox)
 
-        'Ստանում ենք ցույցի տարբերակի կոմբո բարը, որն նախօրոք թաքցնված էր
+        'Ստանում ենք արժեքի ցուցակը, որը նախօրոք թաքցված էր
         Dim bacvoComboBox As ComboBox = CType(ayloComboBox.Parent.Controls(4), ComboBox)
 
-        'Ստանում ենք ցույցի տարբերակի բեքստ բոկսը, որը կոդի համար է, նախօրոք թաքցնված էր
+        'Ստանում ենք ամսաթվի ընտրիչը, որը նախօրոք թաքցված էր
         Dim bacvoDateTimePicker As DateTimePicker = CType(ayloComboBox.Parent.Controls(5), DateTimePicker)
 
 
@@ -341,7 +341,7 @@ Public Class ReportVcharumner
         Dim pagiID As String = oComponent.ID
 
         Select Case oComponent.ID
-            'If the selected index changes SelectedIndexChanged with the column data type Date
+            'The date field takes its value from the date picker
             Case "Amsativ"
                 ' The operator text is copied as-is into the SQL fragment.
                 pagiID = pagiID & " " & bacetrComboBox.SelectedItem.ToString
@@ -432,8 +432,8 @@ Public Class ReportVcharumner
             ListBox_T.Items.Add(andOrEl)
         End If
 
-        Dim combobox_T As ImClacner.MyCucakEl = New ImClacner.MyCucakEl(pagiID, pagiEl)
-        ListBox_T.Items.Add(combobox_T)
+        Dim paymanEl As ImClacner.MyCucakEl = New ImClacner.MyCucakEl(pagiID, pagiEl)
+        ListBox_T.Items.Add(paymanEl)
 
         ' Resets the inputs for the next condition. Setting SelectedIndex to -1 raises the handler
         ' above with no selected item.

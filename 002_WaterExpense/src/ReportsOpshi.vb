@@ -5,21 +5,19 @@ Public Class ReportsOpshi
     ''' </summary>
     Public pZapros As String
 
-    'Կարգաբերախումներ
+    'Կարգաբերումներ
     Private Sub ReportsOpshi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim S_LeghatomsDataObj As New ClassDataUtil
-
         '-------------------------------------------------- Կարգաբերում է թվային տվյալների expense տեղեկատվական տարածքը --------------
-        DataGridView2.DataSource = Nothing                                              'Կարգաբերում ենք աղբյուրը Null, հակառակ դեպքում ցանկանալի կողմնորոշումը դժվար է լինում տեղադրել
+        DataGridView2.DataSource = Nothing
         ' Rows.Clear and Rows.Add throw on a data-bound grid, so DataSource has to be Nothing
         ' before the rows are filled by hand.
         DataGridView2.Rows.Clear()                                                             'Մաքրում ենք տողերը
-        DataGridView2.Refresh()                                                                'Նորարդեցնում ենք ցուցադրումը
+        DataGridView2.Refresh()                                                                'Թարմացնում ենք ցուցադրումը
         DataGridView2.AutoGenerateColumns = False                          'Չստեղծել սյուները ինքնուրույն
-        DataGridView2.RowHeadersVisible = True                                          'Թույլատրում ենք սյուների տողերի սաղավարտի տեսանելիությունը
-        DataGridView2.RowHeadersWidth = 22                                               'Տողաններ սյունակի սաղավարտի տողի լայնությունը
-        '------------------------------------------- ___ Ստանձին սյուները _________--------------------
+        DataGridView2.RowHeadersVisible = True                                          'Ցույց ենք տալիս տողերի վերնագրերի սյունը
+        DataGridView2.RowHeadersWidth = 22                                               'Տողերի վերնագրերի սյան լայնությունը
+        '------------------------------------------- ___ Առանձին սյուները _________--------------------
 
         'Համարը
         Dim col1 As New DataGridViewTextBoxColumn()
@@ -123,9 +121,9 @@ Public Class ReportsOpshi
                                         " ORDER BY Address, Apartment, LastName, FirstName, MiddleName"
 
         Dim sqlObjectCnt As New OleDb.OleDbConnection(connectionString)
-        Dim myObject As New OleDb.OleDbCommand(Vorovox, sqlObjectCnt)               'Կատարողական գործողության օժանդակ կառուցվածքներ
+        Dim myCommand As New OleDb.OleDbCommand(Vorovox, sqlObjectCnt)               'Կատարողական գործողության օժանդակ կառուցվածքներ
         Dim myMatDataTable As New DataTable
-        Dim myMatDataAdapter As New OleDb.OleDbDataAdapter(myObject)
+        Dim myMatDataAdapter As New OleDb.OleDbDataAdapter(myCommand)
 
         Dim amsativ As String = S_LeghatomsDataObj.VeradarcruArgeqn("Select Max(Amsativ) As Mecaguyn From Debts", "Mecaguyn")
 
@@ -141,7 +139,6 @@ Public Class ReportsOpshi
 
         Me.Text = " Ջրի վարձերի և պարտքերի ցուցակը " & Year(CDate(amsativ)) & "թ-ի " & HayerenAmis(CByte(Month(CDate(amsativ)))) & " ամսվա համար"
 
-        Dim CoolJ As Integer
         Dim S_LeghatomsDataRow As DataRow
         Dim SHaxoxIndex As Integer
 
@@ -150,7 +147,6 @@ Public Class ReportsOpshi
             myMatDataAdapter.Fill(myMatDataTable)
 
             sqlObjectCnt.Open()
-            CoolJ = myMatDataTable.Rows.Count
             SHaxoxIndex = 0
 
             For Each S_LeghatomsDataRow In myMatDataTable.Rows
@@ -164,9 +160,9 @@ Public Class ReportsOpshi
                 pGrid.Rows(SHaxoxIndex).Cells(2).Value = S_LeghatomsDataRow.Item(1).ToString & " " & S_LeghatomsDataRow.Item(2).ToString
                 pGrid.Rows(SHaxoxIndex).Cells(3).Value = JrachaperTvyalner(CLng(S_LeghatomsDataRow.Item(0).ToString))
 
-                Dim OdoJ As ImClacner.ClasQanakGumar = IDCaxsPartq(CLng(S_LeghatomsDataRow.Item(0).ToString), CDate(amsativ))
-                pGrid.Rows(SHaxoxIndex).Cells(4).Value = OdoJ.Qanak
-                pGrid.Rows(SHaxoxIndex).Cells(5).Value = OdoJ.Gumar
+                Dim QanakGumar As ImClacner.ClasQanakGumar = IDCaxsPartq(CLng(S_LeghatomsDataRow.Item(0).ToString), CDate(amsativ))
+                pGrid.Rows(SHaxoxIndex).Cells(4).Value = QanakGumar.Qanak
+                pGrid.Rows(SHaxoxIndex).Cells(5).Value = QanakGumar.Gumar
 
                 ' Payments are summed from the first day of the latest billing month inclusive.
                 ' The date is formatted month-first because a #...# literal in Access SQL is read
@@ -231,49 +227,49 @@ Public Class ReportsOpshi
         Dim pButton As Button = CType(sender, Button)
         ' The controls are found by their index in the filter form's Controls collection. Adding,
         ' removing or reordering controls on that form changes which box is read here.
-        Dim ExpTextBox2 As TextBox = CType(pButton.Parent.Controls(7), TextBox)                              'Տեքստային տուփ
-        Dim ExpTextBox7 As TextBox = CType(pButton.Parent.Controls(9), TextBox)                              'Տեքստային տուփ
-        Dim ExpTextBox1 As TextBox = CType(pButton.Parent.Controls(5), TextBox)                              'Տեքստային տուփ
-        Dim ExpTextBox11 As TextBox = CType(pButton.Parent.Controls(2), TextBox)                              'Տեքստային տուփ
-        Dim ExpTextBox10 As ComboBox = CType(pButton.Parent.Controls(1), ComboBox)
+        Dim txtAzganun As TextBox = CType(pButton.Parent.Controls(7), TextBox)                              'Տեքստային տուփ
+        Dim txtAnun As TextBox = CType(pButton.Parent.Controls(9), TextBox)                              'Տեքստային տուփ
+        Dim txtHayranun As TextBox = CType(pButton.Parent.Controls(5), TextBox)                              'Տեքստային տուփ
+        Dim txtBnakaran As TextBox = CType(pButton.Parent.Controls(2), TextBox)                              'Տեքստային տուփ
+        Dim cmbHasce As ComboBox = CType(pButton.Parent.Controls(1), ComboBox)
 
         pZapros = ""
 
-        If Trim(ExpTextBox7.Text) <> "" Then
+        If Trim(txtAnun.Text) <> "" Then
             ' The first name matches anywhere in the field, while the other fields match only as a
             ' prefix. Single quotes are doubled so they stay inside the SQL string literal.
-            pZapros = "  FirstName LIKE '%" & Replace(Trim(ExpTextBox7.Text), "'", "''") & "%'"
+            pZapros = "  FirstName LIKE '%" & Replace(Trim(txtAnun.Text), "'", "''") & "%'"
         End If
 
-        If Trim(ExpTextBox2.Text) <> "" Then
+        If Trim(txtAzganun.Text) <> "" Then
             If pZapros = "" Then
-                pZapros = " LastName LIKE '" & Replace(Trim(ExpTextBox2.Text), "'", "''") & "%'"
+                pZapros = " LastName LIKE '" & Replace(Trim(txtAzganun.Text), "'", "''") & "%'"
             Else
-                pZapros = pZapros & " AND LastName LIKE '" & Replace(Trim(ExpTextBox2.Text), "'", "''") & "%'"
+                pZapros = pZapros & " AND LastName LIKE '" & Replace(Trim(txtAzganun.Text), "'", "''") & "%'"
             End If
         End If
 
-        If Trim(ExpTextBox1.Text) <> "" Then
+        If Trim(txtHayranun.Text) <> "" Then
             If pZapros = "" Then
-                pZapros = " MiddleName LIKE '" & Replace(Trim(ExpTextBox1.Text), "'", "''") & "%'"
+                pZapros = " MiddleName LIKE '" & Replace(Trim(txtHayranun.Text), "'", "''") & "%'"
             Else
-                pZapros = pZapros & " AND MiddleName LIKE '" & Replace(Trim(ExpTextBox1.Text), "'", "''") & "%'"
+                pZapros = pZapros & " AND MiddleName LIKE '" & Replace(Trim(txtHayranun.Text), "'", "''") & "%'"
             End If
         End If
 
-        If Trim(ExpTextBox10.Text) <> "" Then
+        If Trim(cmbHasce.Text) <> "" Then
             If pZapros = "" Then
-                pZapros = " Address LIKE '" & Replace(Trim(ExpTextBox10.Text), "'", "''") & "%'"
+                pZapros = " Address LIKE '" & Replace(Trim(cmbHasce.Text), "'", "''") & "%'"
             Else
-                pZapros = pZapros & " AND Address LIKE '" & Replace(Trim(ExpTextBox10.Text), "'", "''") & "%'"
+                pZapros = pZapros & " AND Address LIKE '" & Replace(Trim(cmbHasce.Text), "'", "''") & "%'"
             End If
         End If
 
-        If Trim(ExpTextBox11.Text) <> "" Then
+        If Trim(txtBnakaran.Text) <> "" Then
             If pZapros = "" Then
-                pZapros = " Apartment LIKE '" & Replace(Trim(ExpTextBox11.Text), "'", "''") & "%'"
+                pZapros = " Apartment LIKE '" & Replace(Trim(txtBnakaran.Text), "'", "''") & "%'"
             Else
-                pZapros = pZapros & " AND Apartment LIKE '" & Replace(Trim(ExpTextBox11.Text), "'", "''") & "%'"
+                pZapros = pZapros & " AND Apartment LIKE '" & Replace(Trim(txtBnakaran.Text), "'", "''") & "%'"
             End If
         End If
 

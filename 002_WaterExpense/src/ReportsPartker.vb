@@ -10,7 +10,6 @@ Public Class ReportsPartker
     Private Sub ReportsPartker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ComboBox3.SelectedIndex = 0
 
-        Dim ClassDataUtil As New ClassDataUtil
         pZapros = ""
 
         Me.DataGridView2.DataSource = Nothing
@@ -99,16 +98,16 @@ Public Class ReportsPartker
         Dim sda As New OleDbDataAdapter()
         Dim cmd As New OleDbCommand(sqlCommand, con)
         sda.SelectCommand = cmd 
-        Dim dbDataSet As New DataTable()
+        Dim dbDataTable As New DataTable()
         ' InvariantCulture keeps comparisons and formatting in the table independent of the
         ' machine's culture.
-        dbDataSet.Locale = System.Globalization.CultureInfo.InvariantCulture
+        dbDataTable.Locale = System.Globalization.CultureInfo.InvariantCulture
         Try
-            sda.Fill(dbDataSet)
+            sda.Fill(dbDataTable)
         Finally
             con.Close()
         End Try
-        Return dbDataSet
+        Return dbDataTable
     End Function
     Public Sub TarmacruTvyalnern()
 
@@ -157,18 +156,18 @@ Public Class ReportsPartker
         Dim FormQaxq As New CaxsPartqFind()
         FormQaxq.pKanchoxPatuhan = 3
         FormQaxq.MdiParent = FormMain
-        Dim pProcedureACB_SQL As ImClacner.MyCucakEl
+        Dim pDasht As ImClacner.MyCucakEl
 
-        pProcedureACB_SQL = New ImClacner.MyCucakEl("LastName", "Ազգանուն")
-        FormQaxq.ComboBox1.Items.Add(pProcedureACB_SQL)
-        pProcedureACB_SQL = New ImClacner.MyCucakEl("FirstName", "Անուն")
-        FormQaxq.ComboBox1.Items.Add(pProcedureACB_SQL)
-        pProcedureACB_SQL = New ImClacner.MyCucakEl("MiddleName", "Հայրանուն")
-        FormQaxq.ComboBox1.Items.Add(pProcedureACB_SQL)
-        pProcedureACB_SQL = New ImClacner.MyCucakEl("Address", "Հասցե")
-        FormQaxq.ComboBox1.Items.Add(pProcedureACB_SQL)
-        pProcedureACB_SQL = New ImClacner.MyCucakEl("Balans", "Պարտք")
-        FormQaxq.ComboBox1.Items.Add(pProcedureACB_SQL)
+        pDasht = New ImClacner.MyCucakEl("LastName", "Ազգանուն")
+        FormQaxq.ComboBox1.Items.Add(pDasht)
+        pDasht = New ImClacner.MyCucakEl("FirstName", "Անուն")
+        FormQaxq.ComboBox1.Items.Add(pDasht)
+        pDasht = New ImClacner.MyCucakEl("MiddleName", "Հայրանուն")
+        FormQaxq.ComboBox1.Items.Add(pDasht)
+        pDasht = New ImClacner.MyCucakEl("Address", "Հասցե")
+        FormQaxq.ComboBox1.Items.Add(pDasht)
+        pDasht = New ImClacner.MyCucakEl("Balans", "Պարտք")
+        FormQaxq.ComboBox1.Items.Add(pDasht)
 
         ' Handlers are attached to this dialog instance only. The dialog is shown modeless inside
         ' the main MDI window.
@@ -185,37 +184,37 @@ Public Class ReportsPartker
         ' The editor and date picker are found by position in the dialog's Controls collection.
         ' Because of On Error Resume Next, a failed cast here skips the step silently instead of
         ' raising an error.
-        Dim TextBox_1 As ComboBox = DirectCast(senderComboBox.Parent.Controls(4), ComboBox)
+        Dim bacvoComboBox As ComboBox = DirectCast(senderComboBox.Parent.Controls(4), ComboBox)
         Dim pDate1 As DateTimePicker = DirectCast(senderComboBox.Parent.Controls(5), DateTimePicker)
 
-        Select Case Tesak.ID  ' -ի արժեքին
+        Select Case Tesak.ID
             Case "LastName"
                 pDate1.Visible = False
-                TextBox_1.Visible = True
-                TextBox_1.Items.Clear()
-                TextBox_1.Text = ""
+                bacvoComboBox.Visible = True
+                bacvoComboBox.Items.Clear()
+                bacvoComboBox.Text = ""
             Case "FirstName"
                 pDate1.Visible = False
-                TextBox_1.Visible = True
-                TextBox_1.Items.Clear()
-                TextBox_1.Text = ""
+                bacvoComboBox.Visible = True
+                bacvoComboBox.Items.Clear()
+                bacvoComboBox.Text = ""
             Case "MiddleName"
                 pDate1.Visible = False
-                TextBox_1.Visible = True
-                TextBox_1.Items.Clear()
-                TextBox_1.Text = ""
+                bacvoComboBox.Visible = True
+                bacvoComboBox.Items.Clear()
+                bacvoComboBox.Text = ""
             Case "Address"
                 pDate1.Visible = False
-                TextBox_1.Visible = True
-                TextBox_1.Text = ""
+                bacvoComboBox.Visible = True
+                bacvoComboBox.Text = ""
                 ' For Address, the dropdown is filled from the existing WaterUsers addresses so a
                 ' value can be picked instead of typed.
-                Call Module_Himnakan.ComboBox_Lcru(TextBox_1, "WaterUsers", "Address", "Address", "", True)
+                Call Module_Himnakan.ComboBox_Lcru(bacvoComboBox, "WaterUsers", "Address", "Address", "", True)
             Case "Balans"
                 pDate1.Visible = False
-                TextBox_1.Visible = True
-                TextBox_1.Items.Clear()
-                TextBox_1.Text = ""
+                bacvoComboBox.Visible = True
+                bacvoComboBox.Items.Clear()
+                bacvoComboBox.Text = ""
         End Select
     End Sub
 
@@ -249,9 +248,9 @@ Public Class ReportsPartker
         ' or adding controls on that form breaks these casts.
         Dim LComboBox1 As ComboBox = DirectCast(ButtonX.Parent.Controls(6), ComboBox)
         Dim LComboBox2 As ComboBox = DirectCast(ButtonX.Parent.Controls(10), ComboBox)
-        Dim TextBox1 As ComboBox = DirectCast(ButtonX.Parent.Controls(4), ComboBox)
+        Dim bacvoComboBox As ComboBox = DirectCast(ButtonX.Parent.Controls(4), ComboBox)
         Dim ListBox1 As ListBox = DirectCast(ButtonX.Parent.Controls(3), ListBox)
-        Dim LRadioButtonOr As RadioButton = DirectCast(ButtonX.Parent.Controls(9).Controls(1), RadioButton)
+        Dim LRadioButtonAnd As RadioButton = DirectCast(ButtonX.Parent.Controls(9).Controls(1), RadioButton)
         Dim pDate1 As DateTimePicker = DirectCast(ButtonX.Parent.Controls(5), DateTimePicker)
 
         ' A condition needs both a field and an operator; without either nothing is added.
@@ -261,34 +260,34 @@ Public Class ReportsPartker
         Dim pTesak As ImClacner.MyCucakEl = CType(LComboBox2.SelectedItem, ImClacner.MyCucakEl)
         Dim pVendacsArj As String = pTesak.ID
 
-        Select Case pTesak.ID  ' -ի արժեքին
+        Select Case pTesak.ID
             Case "LastName"
                 pVendacsArj = pVendacsArj & " " & LComboBox1.SelectedItem.ToString
                 If LComboBox1.Text = "LIKE" Then
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "%'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "%'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 Else
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
 
                 End If
             Case "FirstName"
                 pVendacsArj = pVendacsArj & " " & LComboBox1.SelectedItem.ToString
                 If LComboBox1.Text = "LIKE" Then
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "%'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "%'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 Else
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 End If
             Case "MiddleName"
                 pVendacsArj = pVendacsArj & " " & LComboBox1.SelectedItem.ToString
                 If LComboBox1.Text = "LIKE" Then
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "%'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "%'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 Else
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 End If
             Case "Address"
                 pVendacsArj = pVendacsArj & " " & LComboBox1.SelectedItem.ToString
@@ -296,25 +295,25 @@ Public Class ReportsPartker
                     ' Address LIKE matches anywhere in the text ('%x%'), while the name fields
                     ' match only as a prefix ('x%'). Single quotes are doubled so the text stays
                     ' inside the SQL literal.
-                    pVendacsArj = pVendacsArj & " '%" & Replace(Trim(TextBox1.Text), "'", "''") & "%'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '%" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "%'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 Else
-                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(TextBox1.Text), "'", "''") & "'"
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " '" & Replace(Trim(bacvoComboBox.Text), "'", "''") & "'"
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 End If
             Case "Balans"
                 pVendacsArj = pVendacsArj & " " & LComboBox1.SelectedItem.ToString
                 ' A balance condition needs a number because it is placed in the SQL unquoted,
                 ' read in the culture IsNumeric checked it in and written with a dot. Otherwise the
                 ' user is warned and nothing is added to the list.
-                If Not IsNumeric(TextBox1.Text) Then
+                If Not IsNumeric(bacvoComboBox.Text) Then
                     Dim pForm As New FormHaxordagrutyun
                     pForm.Lab_SMS.Text = "Ներմուծեք թիվ"
                     pForm.ShowDialog()
                     Return
                 Else
-                    pVendacsArj = pVendacsArj & " " & CDbl(TextBox1.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
-                    pMutq = pMutq & " " & Trim(TextBox1.Text)
+                    pVendacsArj = pVendacsArj & " " & CDbl(bacvoComboBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    pMutq = pMutq & " " & Trim(bacvoComboBox.Text)
                 End If
         End Select
 
@@ -327,7 +326,7 @@ Public Class ReportsPartker
 
             ' When this radio button is checked the conditions are joined with And; otherwise they
             ' are joined with Or.
-            If LRadioButtonOr.Checked Then
+            If LRadioButtonAnd.Checked Then
                 RadioutyunRus = "And"
                 Radioutyun = "և"
 
@@ -339,13 +338,13 @@ Public Class ReportsPartker
             ListBox1.Items.Add(Radioutyun_CucakEl)
         End If
         Dim Elem As New ImClacner.MyCucakEl(pVendacsArj, pMutq)
-        TextBox1.Visible = True
+        bacvoComboBox.Visible = True
         ListBox1.Items.Add(Elem)
 
         ' Clears the pickers and the value box for the next condition.
         LComboBox1.SelectedIndex = -1
         LComboBox2.SelectedIndex = -1
-        TextBox1.Text = ""
+        bacvoComboBox.Text = ""
     End Sub
 
 End Class

@@ -22,9 +22,9 @@ Public Class FormLogin
         End If
 
         pCackagriStugum = pCackagriStugum + 1
-        Dim F1 As New FormHaxordagrutyun
-        F1.Lab_SMS.Text = "Ծածկագիրը սխալ է:"
-        F1.ShowDialog()
+        Dim Haxordagrutyun As New FormHaxordagrutyun
+        Haxordagrutyun.Lab_SMS.Text = "Ծածկագիրը սխալ է:"
+        Haxordagrutyun.ShowDialog()
 
         ' The third wrong password ends the dialog without OK, and so the program.
         If pCackagriStugum >= 3 Then

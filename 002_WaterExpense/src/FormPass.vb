@@ -9,16 +9,16 @@ Public Class FormPass
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim F1 As New FormHaxordagrutyun
+        Dim Haxordagrutyun As New FormHaxordagrutyun
 
         If Not FormLogin.CackagirHamapatasxan(TextBox1.Text) Then
-            F1.Lab_SMS.Text = "Հին ծածկագիրը սխալ է:"
-            F1.ShowDialog()
+            Haxordagrutyun.Lab_SMS.Text = "Հին ծածկագիրը սխալ է:"
+            Haxordagrutyun.ShowDialog()
             Exit Sub
         End If
         If TextBox2.Text <> TextBox3.Text Then
-            F1.Lab_SMS.Text = "Նոր ծածկագրերը չեն համընկնում:"
-            F1.ShowDialog()
+            Haxordagrutyun.Lab_SMS.Text = "Նոր ծածկագրերը չեն համընկնում:"
+            Haxordagrutyun.ShowDialog()
             Exit Sub
         End If
 
@@ -38,8 +38,8 @@ Public Class FormPass
         End Try
 
         If mEkAnal > 0 Then
-            F1.Lab_SMS.Text = "Ծածկագիրը փոխված է:"
-            F1.ShowDialog()
+            Haxordagrutyun.Lab_SMS.Text = "Ծածկագիրը փոխված է:"
+            Haxordagrutyun.ShowDialog()
             Me.Close()
         End If
     End Sub

@@ -133,8 +133,8 @@ Public Class ReadingsTests
         End Try
     End Sub
 
-    ' Issue 10: deleting a reading of 10 February removes both meters' February readings and
-    ' charge, and reprices March from the meters' start at March's own tariff (40 at 150).
+    ' Deleting a reading of 10 February removes both meters' February readings and charge,
+    ' and reprices March from the meters' start at March's own tariff (40 at 150).
     <Fact>
     Public Sub Delete_DayBelow13_RemovesChargeAndRepricesNextMonth()
         Dim L = Bacel()

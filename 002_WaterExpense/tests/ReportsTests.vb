@@ -14,8 +14,8 @@ End Module
 
 ' The reports, each opened from FormMain's menu.
 Public Class ReportsTests
-    ' The latest charge month in the title; per active subscriber the name under Բաժանորդ (issue
-    ' 10), address, last readings, the month before's use and charge, March payments, balance.
+    ' The latest charge month in the title; per active subscriber the name under Բաժանորդ,
+    ' address, last readings, the month before's use and charge, March payments, balance.
     <Fact>
     Public Sub ReportsOpshi_MonthList()
         Lcnel()
@@ -83,7 +83,7 @@ Public Class ReportsTests
         End Try
     End Sub
 
-    ' Under the title and header, one row per active subscriber, last name first (issue 10).
+    ' Under the title and header, one row per active subscriber, last name first.
     <Fact>
     Public Sub AmsvaVcharumnerCank_OneRowPerActiveSubscriber()
         Lcnel()

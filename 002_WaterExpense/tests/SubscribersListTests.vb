@@ -38,7 +38,7 @@ Public Class SubscribersListTests
         End Try
     End Sub
 
-    ' Issue 10: a subscriber without meters is deleted (Օperate) and the list reloads, no error.
+    ' A subscriber without meters is deleted (Օperate) and the list reloads, no error.
     <Fact>
     Public Sub Delete_MeterlessSubscriber_ListReloadsNoError()
         Lcnel()

@@ -214,7 +214,8 @@ Public Class CaxsPartq
         If e.RowIndex > -1 And e.Button = MouseButtons.Right Then
             DataGridView2.Rows(e.RowIndex).Selected = True
             Dim p As Point = DataGridView2.PointToClient(MousePosition)
-            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's
+            ' commands read DataGridView2 itself.
             ContextMenuStrip1.Show(DataGridView2, p.X, p.Y)
         End If
     End Sub

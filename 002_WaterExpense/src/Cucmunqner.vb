@@ -262,7 +262,8 @@ Public Class Cucmunqner
         If e.RowIndex > -1 And e.Button = System.Windows.Forms.MouseButtons.Right Then
             DataGridView2.Rows(e.RowIndex).Selected = True
             Dim clientPoint = DataGridView2.PointToClient(MousePosition)
-            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's
+            ' commands read DataGridView2 itself.
             ContextMenuStrip1.Show(DataGridView2, clientPoint.X, clientPoint.Y)
         End If
 
@@ -316,9 +317,9 @@ Public Class Cucmunqner
             Next i
             'pahum enk programman
             If pJrogtagorcox = 0 Then
-                ' pJrogtagorcox is set by the first delete that removed readings, so it stays 0 only when
-                ' none did (no row selected, or every delete failed). A second meter row of the same
-                ' subscriber and date removes nothing, its readings went with the first.
+                ' pJrogtagorcox is set by the first delete that removed readings, so it stays 0 only
+                ' when none did (no row selected, or every delete failed). A second meter row of the
+                ' same subscriber and date removes nothing, its readings went with the first.
                 Dim FrmHaxord As New FormHaxordagrutyun()
                 FrmHaxord.Lab_SMS.Text = "Տվյալների հեռացման ժամանակ տեղի է ունեցել սխալ"
                 FrmHaxord.ShowDialog()

@@ -304,7 +304,8 @@ Public Class Jrogtagorcox
                 ' include it. Return keeps a right-click from toggling expansion.
                 DataGridView2.Rows(e.RowIndex).Selected = True
                 Dim MousePoint As Point = DataGridView2.PointToClient(MousePosition)
-                ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
+                ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's
+                ' commands read DataGridView2 itself.
                 ContextMenuStrip1.Show(DataGridView2, MousePoint.X, MousePoint.Y)
                 Return
             End If

@@ -212,7 +212,8 @@ Public Class Sakagner
             ' Selecting the row here is what lets the delete loop find it.
             DataGridView2.Rows(e.RowIndex).Selected = True
             Dim pPoint As Point = DataGridView2.PointToClient(Control.MousePosition)
-            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's
+            ' commands read DataGridView2 itself.
             ContextMenuStrip1.Show(DataGridView2, pPoint.X, pPoint.Y)
         End If
 

@@ -196,7 +196,8 @@ Public Class Vcharumner
         If (e.RowIndex > -1) And e.Button = Windows.Forms.MouseButtons.Right Then
             Me.DataGridView2.Rows(e.RowIndex).Selected = True
             Dim Mouse As Point = Me.DataGridView2.PointToClient(MousePosition)
-            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's commands read DataGridView2 itself.
+            ' Mono's ContextMenuStrip.Show(control, x, y) leaves SourceControl empty, so the menu's
+            ' commands read DataGridView2 itself.
             ContextMenuStrip1.Show(Me.DataGridView2, Mouse.X, Mouse.Y)
         End If
     End Sub
